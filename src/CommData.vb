@@ -1,0 +1,9 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' An empty class that declares no fields, properties or methods.
+''' </summary>
+Public Class CommData
+
+
+End Class
