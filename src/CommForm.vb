@@ -190,6 +190,7 @@ Public Class CommForm
 
             GetInput.ShowDialog()
             If (UpdateData And Val(GetInput.NewValue.Text) >= 30 And Val(GetInput.NewValue.Text) <= 1000) Then
+                SimSpeed = GetInput.NewValue.Text
                 ' For example, a SimSpeed of 500 gives an increment of 2.
                 SimSpeedIncrement = Val(SimSpeed) * 0.004
 
