@@ -394,14 +394,14 @@ Public Class MenuForm
                             If MarkStatus = "m" Or MarkStatus = "M" Then
                                 If MarkStatus <> LastMarkStatus Then
                                     If MarkStatus = "M" Then
-                                        ' Major mark depth is the counter times the spacing: "100"
-                                        ' gives 100, "25" gives 25, anything else gives 50. For
+                                        ' Major mark depth is the counter times the spacing: "100" or "100Ft"
+                                        ' gives 100, "25" or "25Mt" gives 25, anything else gives 50. For
                                         ' example, the 3rd mark at 25 spacing is " 75", or -75
                                         ' when Encoder1Enabled and the sign is "-".
                                         MajorMarkCounter = MajorMarkCounter + 1
-                                        If DisableMark = "100" Then
+                                        If Val(DisableMark) = 100 Then
                                             MarkDepth = Str(MajorMarkCounter * 100)
-                                        ElseIf DisableMark = "25" Then
+                                        ElseIf Val(DisableMark) = 25 Then
                                             MarkDepth = Str(MajorMarkCounter * 25)
                                         Else
                                             MarkDepth = Str(MajorMarkCounter * 50)
@@ -423,12 +423,12 @@ Public Class MenuForm
                                             MsgBox("Error Appending To MMK Log File")
                                         End Try
                                         'Get Post mark depth and tension for Bundle
-                                        If DisableMark = "100" Then
+                                        If Val(DisableMark) = 100 Then
                                             ' Recomputed without the sign, so the line logged
                                             ' through FileHandle carries a positive mark depth
                                             ' even when MarkDepth was negated.
                                             TempDepth = Str(MajorMarkCounter * 100)
-                                        ElseIf DisableMark = "25" Then
+                                        ElseIf Val(DisableMark) = 25 Then
                                             TempDepth = Str(MajorMarkCounter * 25)
                                         Else
                                             TempDepth = Str(MajorMarkCounter * 50)
@@ -446,7 +446,7 @@ Public Class MenuForm
                                         ' plus the counter: 200 + 35 = 235. Otherwise the counter
                                         ' is divided by 3: 50 + 11.67 gives "61.7". After a mark
                                         ' reset MarkDepth is "", and Val gives 0.
-                                        If DisableMark = "100" Then
+                                        If Val(DisableMark) = 100 Then
                                             TempDepth = Str(Val(MarkDepth) + MinorMarkCounter)
                                         Else
                                             TempDepth = Format(Val(MarkDepth) + Math.Round(MinorMarkCounter / 3, 2), ".0")

@@ -1,0 +1,71 @@
+''' <summary>
+''' Runs the stand-in unit (stubs/unit) as its own process on two free loopback ports, points COM1
+''' and COM2 at it, and keeps every command it prints. Connect() joins this test process's program
+''' to it as the start-up does when the port opens: COM1 open, time drive off.
+''' </summary>
+Public Class StandIn
+    Implements IDisposable
+
+    Private ReadOnly Unit As Process
+    Private ReadOnly Received As New List(Of String)
+
+    Public Sub New(Optional Speed As Double = 0, Optional Tension As Double = 0, Optional Tension2 As Double = 0)
+        Dim Ports = {FreePort(), FreePort()}
+        Dim Exe = Path.Combine(Path.GetDirectoryName(GetType(StandIn).Assembly.Location), "..", "..", "..", "..", "stubs", "unit", "bin", "Debug", "net48", "StandInUnit.exe")
+        Unit = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2} {3} {4} {5}", Path.GetFullPath(Exe), Ports(0), Ports(1), Speed, Tension, Tension2)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler Unit.OutputDataReceived, Sub(sender, e)
+                                                SyncLock Received
+                                                    If e.Data IsNot Nothing Then Received.Add(e.Data)
+                                                End SyncLock
+                                            End Sub
+        Unit.BeginOutputReadLine()
+        WaitFor("COM2 listening on 127.0.0.1:" & Ports(1))
+        Environment.SetEnvironmentVariable("COM1", "127.0.0.1:" & Ports(0))
+        Environment.SetEnvironmentVariable("COM2", "127.0.0.1:" & Ports(1))
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Probe.Start()
+        FreePort = CType(Probe.LocalEndpoint, Net.IPEndPoint).Port
+        Probe.Stop()
+    End Function
+
+    Public Sub Connect()
+        CommMenu.CommConnect_Click(Nothing, Nothing)
+        TimeDrive = False
+    End Sub
+
+    ''' <summary>The commands received so far, D polls left out.</summary>
+    Public Function Commands() As String()
+        SyncLock Received
+            Return Received.Where(Function(line) line <> "COM1 D" AndAlso line <> "COM2 t" AndAlso line <> "COM2 d").ToArray()
+        End SyncLock
+    End Function
+
+    ''' <summary>Waits, pumping the program's timers, for the unit to print Line.</summary>
+    Public Sub WaitFor(Line As String, Optional Seconds As Integer = 5)
+        Dim Deadline = Date.Now.AddSeconds(Seconds)
+        Do Until Date.Now > Deadline
+            SyncLock Received
+                If Received.Contains(Line) Then Exit Sub
+            End SyncLock
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.Contains(Line, Commands())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oCP.Close()
+        mCP.Close()
+        CommMenu.CommPortOpen = False
+        Com2PortOpen = False
+        TimeDrive = True
+        Unit.Kill()
+        Unit.Dispose()
+        For Port = 1 To 2
+            Environment.SetEnvironmentVariable("COM" & Port, Nothing)
+        Next
+    End Sub
+End Class

@@ -1,0 +1,60 @@
+''' <summary>
+''' The program joined to the stand-in unit on COM1 and the tension 2 board on COM2.
+''' </summary>
+Public Class UnitTests
+
+    ReadOnly Queries As String() = {"CA", "CF", "CJ", "CN", "CI", "CK", "CL", "CM", "CB", "CO", "CC", "CV", "CY", "C$", "C#", "C~", "C?", "C!", "C@", "C=", "C+"}
+
+    ''' <summary>
+    ''' The whole program in its own process, as the start command runs it, with an IXDEZA.DAT
+    ''' that enables tension 2; the line runs at 6000 ft/min, so a 100 ft mark passes each second.
+    ''' </summary>
+    <Fact>
+    Public Sub ConnectedStartReadsTheSettingsSetsUpTension2AndLogsRowsAndMarks()
+        Using Unit As New StandIn(6000, 2500, 1500)
+            Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "hoistman-" & Guid.NewGuid().ToString("N"))).FullName
+            Dim Drive = Directory.CreateDirectory(Path.Combine(Folder, "C:")).FullName
+            ' Tension 1 and 2 scales, minor and major alarm sliders, gain, trigger, tension 2
+            ' enabled, its fullscale and its sensitivity.
+            File.WriteAllText(Path.Combine(Drive, "IXDEZA.DAT"), "5000,5000,3.3,3.3,5,800,1,6500,2" & vbCrLf)
+            Dim Start As New ProcessStartInfo("mono", """" & GetType(MainModule).Assembly.Location & """") With {.UseShellExecute = False, .WorkingDirectory = Folder}
+            Start.EnvironmentVariables("MONO_IOMAP") = "all"
+            Using Program = Process.Start(Start)
+                Try
+                    Unit.WaitFor("COM2 S", 20)
+                    Dim Deadline = Date.Now.AddSeconds(20)
+                    Do Until Hoistman.ReadLog(Path.Combine(Drive, "MMKLOG0.TXT")).Contains("*  200") OrElse Date.Now > Deadline
+                        Threading.Thread.Sleep(200)
+                    Loop
+                Finally
+                    Program.Kill()
+                End Try
+            End Using
+            Assert.Equal(Queries.Select(Function(Query) "COM1 " & Query), Unit.Commands().Where(Function(Line) Line.StartsWith("COM1 C")).Take(Queries.Length))
+            Assert.Equal({"COM2 06500f", "COM2 F", "COM2  2000s", "COM2 S"}, Unit.Commands().Where(Function(Line) Line.StartsWith("COM2 ") AndAlso Not Line.Contains("listening")))
+            Dim Marks = File.ReadAllText(Path.Combine(Drive, "MMKLOG0.TXT"))
+            ' The first major mark at 100 ft spacing is at 100, the next at 200.
+            Assert.Equal("*  100", Text.RegularExpressions.Regex.Match(Marks, "\* +\d+").Value)
+            Assert.Contains("*  200", Marks)
+            ' Rows carry the unit's D reply: depth, speed, tension 1, then tension 2 from the board.
+            Assert.Matches("\d\d:\d\d:\d\d E.D0\+ *\d+\.\d 6000\.0   2500  1500", File.ReadAllText(Path.Combine(Drive, "ACMULOG0.TXT")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APollShowsDepthSpeedAndTensionAndTurnsTheBarRedAtTheTensionAlarm()
+        Using Unit As New StandIn(120, 2500), User As New Hoistman()
+            Unit.Connect()
+            Encoder1Enabled = True
+            TensionAlarm = "2400"
+            MainMenu.Timer1.Start()
+            Unit.WaitFor("COM1 D")
+            Unit.WaitFor("COM1 D")
+            Assert.Equal("  2500", OScope.TensionBox.Text)
+            Assert.Equal(" 120.0", OScope.LineSpeedBox.Text)
+            Assert.InRange(Val(OScope.DepthTextBox.Text), 0.1, 20)
+            Assert.Equal(2500, OScope.AxSlider.Value)
+            Assert.Equal(Drawing.Color.Red, OScope.AxSlider.OnColor)
+        End Using
+    End Sub
+End Class
