@@ -9,10 +9,10 @@ Public Class StandIn
     Private ReadOnly Unit As Process
     Private ReadOnly Received As New List(Of String)
 
-    Public Sub New(Optional Speed As Double = 0, Optional Tension As Double = 0, Optional Tension2 As Double = 0)
+    Public Sub New(Optional Speed As Double = 0, Optional Tension As Double = 0, Optional Tension2 As Double = 0, Optional Units As String = "E")
         Dim Ports = {FreePort(), FreePort()}
         Dim Exe = Path.Combine(Path.GetDirectoryName(GetType(StandIn).Assembly.Location), "..", "..", "..", "..", "stubs", "unit", "bin", "Debug", "net48", "StandInUnit.exe")
-        Unit = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2} {3} {4} {5}", Path.GetFullPath(Exe), Ports(0), Ports(1), Speed, Tension, Tension2)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Unit = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} {2} {3} {4} {5} {6}", Path.GetFullPath(Exe), Ports(0), Ports(1), Speed, Tension, Tension2, Units)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         AddHandler Unit.OutputDataReceived, Sub(sender, e)
                                                 SyncLock Received
                                                     If e.Data IsNot Nothing Then Received.Add(e.Data)

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The program joined to the stand-in unit on COM1 and the tension 2 board on COM2.
 ''' </summary>
+<Collection("Program")>
 Public Class UnitTests
 
     ReadOnly Queries As String() = {"CA", "CF", "CJ", "CN", "CI", "CK", "CL", "CM", "CB", "CO", "CC", "CV", "CY", "C$", "C#", "C~", "C?", "C!", "C@", "C=", "C+"}

@@ -9,7 +9,9 @@
 ' (minor). The unit keeps feet and pounds; its encoder and tension 1 report enabled, the other
 ' settings start as the program's defaults.
 '
-' Usage: mono StandInUnit.exe COM1-PORT COM2-PORT [SPEED-FT/MIN [TENSION-LB [TENSION2-LB]]]
+' Usage: mono StandInUnit.exe COM1-PORT COM2-PORT [SPEED-FT/MIN [TENSION-LB [TENSION2-LB [UNITS]]]]
+' UNITS is the units flag the unit reports: E feet and pounds (the default), F meters and
+' pounds, G feet and kg, M meters and kg.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -39,21 +41,22 @@ Module StandInUnit
 
     ReadOnly Gate As New Object
     Dim Settings As Dictionary(Of String, String)
-    Dim Speed, Tension, Tension2 As Double
+    Dim Speed, Tension, Tension2 As Double, Units As String
     Dim DepthThen As Double, DepthTime As Date = Date.Now
     Dim MarkOrigin As Double, LastMinor As Long, LastMajor As Long
     Dim Fullscale2 As String = "06500", Sensitivity2 As String = "2000"
 
     Function Defaults() As Dictionary(Of String, String)
         Return New Dictionary(Of String, String) From {
-            {"CA", "1.00"}, {"CF", "1"}, {"CJ", "0"}, {"CN", "1"}, {"CI", "2.0000"}, {"CK", "5"},
-            {"CL", "1200"}, {"CM", "0"}, {"CB", "100"}, {"CO", "1"}, {"CC", "2400"}, {"CV", "30000"},
+            {"CA", "1.00"}, {"CF", "1"}, {"CJ", "0"}, {"CN", If(Units = "E" Or Units = "G", "1", "0")}, {"CI", "2.0000"}, {"CK", "5"},
+            {"CL", "1200"}, {"CM", "0"}, {"CB", "100"}, {"CO", If(Units = "G" Or Units = "M", "0", "1")}, {"CC", "2400"}, {"CV", "30000"},
             {"CY", "1"}, {"C$", "0.00"}, {"C#", "0"}, {"C~", "1.00"}, {"C?", "1"}, {"C!", "20000"},
             {"C@", "1"}, {"C=", "4"}, {"C+", "1"}, {"CP", "19999"}, {"C*", "0.0"}, {"C&", "+0.0"},
             {"C%", "0"}, {"C^", "0"}}
     End Function
 
     Sub Main(ByVal Args As String())
+        Units = If(Args.Length > 5, Args(5), "E")
         Settings = Defaults()
         Speed = If(Args.Length > 2, Val(Args(2)), 0)
         Tension = If(Args.Length > 3, Val(Args(3)), 0)
@@ -77,27 +80,39 @@ Module StandInUnit
     End Sub
 
     ''' <summary>
-    ''' A command ends at a carriage return, or when no byte follows for 30 ms (the program sends
-    ''' one-letter commands without one).
+    ''' On COM1 a command ends at a carriage return; one that is not C, X, N or Q followed by a
+    ''' number also ends at the next byte that is not part of a number, or when no byte follows for
+    ''' 30 ms (one-letter commands come without a return). On COM2 a command ends at its letter
+    ''' ("06500f", "t").
     ''' </summary>
     Sub Serve(ByVal Name As String, ByVal Client As TcpClient)
         Using Client
             Dim Stream As NetworkStream = Client.GetStream()
-            Dim Command As New System.Text.StringBuilder
+            Dim Command As String = ""
             Dim One(0) As Byte
             Try
                 Do
-                    If Command.Length > 0 AndAlso Not Client.Client.Poll(30000, SelectMode.SelectRead) Then
-                        Answer(Name, Command.ToString(), Stream)
-                        Command.Clear()
+                    If Command <> "" AndAlso Not Client.Client.Poll(30000, SelectMode.SelectRead) Then
+                        Answer(Name, Command, Stream)
+                        Command = ""
                         Continue Do
                     End If
                     If Stream.Read(One, 0, 1) = 0 Then Exit Do
-                    If One(0) = 13 Then
-                        If Command.Length > 0 Then Answer(Name, Command.ToString(), Stream)
-                        Command.Clear()
+                    Dim Character As Char = ChrW(One(0))
+                    If Character = vbCr Then
+                        If Command <> "" Then Answer(Name, Command, Stream)
+                        Command = ""
+                    ElseIf Name = "COM2" Then
+                        Command &= Character
+                        If Char.IsLetter(Character) Then
+                            Answer(Name, Command, Stream)
+                            Command = ""
+                        End If
+                    ElseIf Command.Length = 1 AndAlso "CXNQ".IndexOf(Command) < 0 AndAlso "0123456789.-+ ".IndexOf(Character) < 0 Then
+                        Answer(Name, Command, Stream)
+                        Command = Character
                     Else
-                        Command.Append(ChrW(One(0)))
+                        Command &= Character
                     End If
                 Loop
             Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is SocketException
@@ -205,7 +220,7 @@ Module StandInUnit
         Dim Flag As String = If(Major <> LastMajor, "M", If(Minor <> LastMinor, "m", " "))
         LastMajor = Major
         LastMinor = Minor
-        Return "E" & Flag & If(Speed >= 0, "D", "U") & "0" & If(Now < 0, "-", "+") &
+        Return Units & Flag & If(Speed >= 0, "D", "U") & "0" & If(Now < 0, "-", "+") &
             Format(Math.Abs(Now), "0.0").PadLeft(7) & " " & Format(Math.Abs(Speed), "0.0").PadLeft(6) & " " &
             Format(Tension, "0").PadLeft(6) & Format(((Minor Mod 20) + 20) Mod 20, "00")
     End Function
