@@ -34,8 +34,7 @@ Public Class MenuTests
             Encoder1Enabled = True
             DepthMenu.ShowDialog()
             Unit.WaitFor("COM1 Z1234.5")
-            Unit.WaitFor("COM1 D")
-            Unit.WaitFor("COM1 D")
+            StandIn.WaitUntil(Function() OScope.DepthTextBox.Text = " 1234.5")
             Assert.Equal(" 1234.5", OScope.DepthTextBox.Text)
         End Using
     End Sub

@@ -45,15 +45,23 @@ Public Class StandIn
 
     ''' <summary>Waits, pumping the program's timers, for the unit to print Line.</summary>
     Public Sub WaitFor(Line As String, Optional Seconds As Integer = 5)
+        WaitUntil(Function()
+                      SyncLock Received
+                          Return Received.Contains(Line)
+                      End SyncLock
+                  End Function, Seconds)
+        SyncLock Received
+            Assert.Contains(Line, Received)
+        End SyncLock
+    End Sub
+
+    ''' <summary>Pumps the program's timers until Done, for Seconds at most.</summary>
+    Public Shared Sub WaitUntil(Done As Func(Of Boolean), Optional Seconds As Integer = 5)
         Dim Deadline = Date.Now.AddSeconds(Seconds)
-        Do Until Date.Now > Deadline
-            SyncLock Received
-                If Received.Contains(Line) Then Exit Sub
-            End SyncLock
+        Do Until Done() OrElse Date.Now > Deadline
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
-        Assert.Contains(Line, Commands())
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -7,7 +7,7 @@ End Class
 ''' Starts the program once for every test, through MainModule.Main with no unit attached, as the
 ''' start command does: the hoistman enters 600 ft/min and closes the main window after three
 ''' seconds, having opened the main menu and Mark Reset from it. The logs it opens stay open for the
-' tests that follow.
+' tests that follow, and a new main window is shown for them.
 ''' </summary>
 Public Class ProgramStart
     Public ReadOnly Messages As List(Of String)
@@ -31,6 +31,10 @@ Public Class ProgramStart
             Messages = User.Messages
             Seen = User.Seen
         End Using
+        ' Closing it ended Main. For the tests that follow, a main window stays open as it does
+        ' while the program runs.
+        OScope = New Form1()
+        OScope.Show()
     End Sub
 End Class
 
@@ -57,6 +61,6 @@ Public Class StartTests
 
     <Fact>
     Public Sub TheMainWindowOpensTheMainMenuAndMarkReset()
-        Assert.Equal({OScope, MainMenu, MarkReset}, Start.Seen.ToArray())
+        Assert.Equal({"Form1", "MenuForm", "MarkResetForm"}, Start.Seen.Select(Function(Form) Form.GetType().Name))
     End Sub
 End Class

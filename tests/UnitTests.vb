@@ -23,10 +23,7 @@ Public Class UnitTests
             Using Program = Process.Start(Start)
                 Try
                     Unit.WaitFor("COM2 S", 20)
-                    Dim Deadline = Date.Now.AddSeconds(20)
-                    Do Until Hoistman.ReadLog(Path.Combine(Drive, "MMKLOG0.TXT")).Contains("*  200") OrElse Date.Now > Deadline
-                        Threading.Thread.Sleep(200)
-                    Loop
+                    StandIn.WaitUntil(Function() Hoistman.ReadLog(Path.Combine(Drive, "MMKLOG0.TXT")).Contains("*  200"), 20)
                 Finally
                     Program.Kill()
                 End Try
@@ -49,8 +46,7 @@ Public Class UnitTests
             Encoder1Enabled = True
             TensionAlarm = "2400"
             MainMenu.Timer1.Start()
-            Unit.WaitFor("COM1 D")
-            Unit.WaitFor("COM1 D")
+            StandIn.WaitUntil(Function() OScope.TensionBox.Text = "  2500")
             Assert.Equal("  2500", OScope.TensionBox.Text)
             Assert.Equal(" 120.0", OScope.LineSpeedBox.Text)
             Assert.InRange(Val(OScope.DepthTextBox.Text), 0.1, 20)
