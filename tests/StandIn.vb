@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Runs the stand-in unit (stubs/unit) as its own process on two free loopback ports, points COM1
 ''' and COM2 at it, and keeps every command it prints. Connect() joins this test process's program
-''' to it as the start-up does when the port opens: COM1 open, time drive off.
+''' to it as the start-up does when the port opens: ports probed, COM1 open, time drive off;
+''' ConnectTension2() opens COM2 as the start-up does when tension 2 is on.
 ''' </summary>
 Public Class StandIn
     Implements IDisposable
@@ -19,6 +20,7 @@ Public Class StandIn
                                                 End SyncLock
                                             End Sub
         Unit.BeginOutputReadLine()
+        WaitFor("COM1 listening on 127.0.0.1:" & Ports(0))
         WaitFor("COM2 listening on 127.0.0.1:" & Ports(1))
         Environment.SetEnvironmentVariable("COM1", "127.0.0.1:" & Ports(0))
         Environment.SetEnvironmentVariable("COM2", "127.0.0.1:" & Ports(1))
@@ -32,14 +34,20 @@ Public Class StandIn
     End Function
 
     Public Sub Connect()
+        CommMenu.Form1_Load(Nothing, Nothing)
         CommMenu.CommConnect_Click(Nothing, Nothing)
         TimeDrive = False
     End Sub
 
-    ''' <summary>The commands received so far, D polls left out.</summary>
+    Public Sub ConnectTension2()
+        mCP.Open(2, 38400, 8, Rs232.DataParity.Parity_None, Rs232.DataStopBit.StopBit_1, 1024)
+        Com2PortOpen = True
+    End Sub
+
+    ''' <summary>The commands received so far, polls left out.</summary>
     Public Function Commands() As String()
         SyncLock Received
-            Return Received.Where(Function(line) line <> "COM1 D" AndAlso line <> "COM2 t" AndAlso line <> "COM2 d").ToArray()
+            Return Received.Where(Function(line) Not {"COM1 D", "COM2 t", "COM2 d"}.Contains(line) AndAlso Not line.Contains(" listening on ")).ToArray()
         End SyncLock
     End Function
 

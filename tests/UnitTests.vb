@@ -29,7 +29,7 @@ Public Class UnitTests
                 End Try
             End Using
             Assert.Equal(Queries.Select(Function(Query) "COM1 " & Query), Unit.Commands().Where(Function(Line) Line.StartsWith("COM1 C")).Take(Queries.Length))
-            Assert.Equal({"COM2 06500f", "COM2 F", "COM2  2000s", "COM2 S"}, Unit.Commands().Where(Function(Line) Line.StartsWith("COM2 ") AndAlso Not Line.Contains("listening")))
+            Assert.Equal({"COM2 06500f", "COM2 F", "COM2  2000s", "COM2 S"}, Unit.Commands().Where(Function(Line) Line.StartsWith("COM2 ")))
             Dim Marks = File.ReadAllText(Path.Combine(Drive, "MMKLOG0.TXT"))
             ' The first major mark at 100 ft spacing is at 100, the next at 200.
             Assert.Equal("*  100", Text.RegularExpressions.Regex.Match(Marks, "\* +\d+").Value)
