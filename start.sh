@@ -7,6 +7,8 @@
 # Usage: ./start.sh [SPEED [TENSION [TENSION2 [UNITS]]]]    or, with no unit attached: ./start.sh --no-unit
 set -euo pipefail
 cd "$(dirname "$0")"
+install -D -m 755 stubs/acrord32.exe "/program files/adobe/acrobat 7.0/reader/acrord32.exe" ||
+  echo "The Acrobat Reader stand-in could not be put in /program files: Help > Manual will fail."
 dotnet build src/HoistmanDisplay.vbproj -nologo -v q
 dotnet build stubs/unit/StandInUnit.vbproj -nologo -v q
 mkdir -p run/C:

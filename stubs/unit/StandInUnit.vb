@@ -6,8 +6,8 @@
 '
 ' It moves a simulated line: the depth changes at a speed in feet per minute, tension 1 and 2
 ' stay at the pounds given, and marks come every mark spacing (major) and every twentieth of it
-' (minor). The unit keeps feet and pounds; its encoder and tension 1 report enabled, the other
-' settings start as the program's defaults.
+' (minor). The unit keeps feet and pounds; its encoder and tension 1 report enabled, its
+' firmware level is 2.00, and the other settings start as the program's defaults.
 '
 ' Usage: mono StandInUnit.exe COM1-PORT COM2-PORT [SPEED-FT/MIN [TENSION-LB [TENSION2-LB [UNITS]]]]
 ' UNITS is the units flag the unit reports: E feet and pounds (the default), F meters and
@@ -50,7 +50,7 @@ Module StandInUnit
         Return New Dictionary(Of String, String) From {
             {"CA", "1.00"}, {"CF", "1"}, {"CJ", "0"}, {"CN", If(Units = "E" Or Units = "G", "1", "0")}, {"CI", "2.0000"}, {"CK", "5"},
             {"CL", "1200"}, {"CM", "0"}, {"CB", "100"}, {"CO", If(Units = "G" Or Units = "M", "0", "1")}, {"CC", "2400"}, {"CV", "30000"},
-            {"CY", "1"}, {"C$", "0.00"}, {"C#", "0"}, {"C~", "1.00"}, {"C?", "1"}, {"C!", "20000"},
+            {"CY", "1"}, {"C$", "0.00"}, {"C#", "0"}, {"C~", "2.00"}, {"C?", "1"}, {"C!", "20000"},
             {"C@", "1"}, {"C=", "4"}, {"C+", "1"}, {"CP", "19999"}, {"C*", "0.0"}, {"C&", "+0.0"},
             {"C%", "0"}, {"C^", "0"}}
     End Function
