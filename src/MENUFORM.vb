@@ -394,10 +394,10 @@ Public Class MenuForm
                             If MarkStatus = "m" Or MarkStatus = "M" Then
                                 If MarkStatus <> LastMarkStatus Then
                                     If MarkStatus = "M" Then
-                                        ' Major mark depth is the counter times the spacing: "100" or "100Ft"
-                                        ' gives 100, "25" or "25Mt" gives 25, anything else gives 50. For
-                                        ' example, the 3rd mark at 25 spacing is " 75", or -75
-                                        ' when Encoder1Enabled and the sign is "-".
+                                        ' Major mark depth is the counter times the spacing: "100"
+                                        ' or "100Ft" gives 100, "25" or "25Mt" gives 25, anything
+                                        ' else gives 50. For example, the 3rd mark at 25 spacing is
+                                        ' " 75", or -75 when Encoder1Enabled and the sign is "-".
                                         MajorMarkCounter = MajorMarkCounter + 1
                                         If Val(DisableMark) = 100 Then
                                             MarkDepth = Str(MajorMarkCounter * 100)
