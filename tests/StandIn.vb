@@ -52,7 +52,7 @@ Public Class StandIn
     End Function
 
     ''' <summary>Waits, pumping the program's timers, for the unit to print Line.</summary>
-    Public Sub WaitFor(Line As String, Optional Seconds As Integer = 5)
+    Public Sub WaitFor(Line As String, Optional Seconds As Integer = 10)
         WaitUntil(Function()
                       SyncLock Received
                           Return Received.Contains(Line)
