@@ -33,6 +33,7 @@ Module StandInUnit
     ReadOnly SwitchCommands As New Dictionary(Of String, String()) From {
         {"p", {"CF", "1"}}, {"H", {"CF", "0"}}, {"u", {"C?", "1"}}, {"d", {"C?", "0"}},
         {"[", {"C@", "1"}}, {"]", {"C@", "0"}}, {"h", {"C+", "1"}}, {"i", {"C+", "0"}},
+        {"^", {"C#", "1"}}, {"&", {"C#", "0"}},
         {"XC", {"CJ", "0"}}, {"XL", {"CJ", "1"}}, {"XT", {"CJ", "2"}}, {"XX", {"CJ", "3"}},
         {"XF", {"CJ", "4"}}, {"XG", {"CJ", "5"}}}
 
