@@ -5,10 +5,6 @@
 <Collection("Program")>
 Public Class AlarmTests
 
-    Private Shared Function Alarms(ParamArray Buttons As Button()) As Action(Of Form)
-        Return Hoistman.Pressing(Buttons.Concat({SetAlarms.ExitButton}).ToArray())
-    End Function
-
     ''' <summary>A press on the slider at a fifth of its width, where the value is 2 of 10.</summary>
     Private Shared Sub DragToTwo(Slider As AxcstSlider.AxSlider)
         GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Slider, {New MouseEventArgs(MouseButtons.Left, 1, (Slider.Width - 1) \ 5, 10, 0)})
@@ -16,7 +12,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub SurfaceAlarmInMetersIsSentInFeet()
-        Using Unit As New StandIn(Units:="F"), User = New Hoistman("100").When(SetAlarms, Alarms(SetAlarms.SurfAlarm))
+        Using Unit As New StandIn(Units:="F"), User = New Hoistman("100").When(SetAlarms, Hoistman.Pressing(SetAlarms.SurfAlarm, SetAlarms.ExitButton))
             Unit.Connect()
             DepthUnits = "M"
             SetAlarms.ShowDialog()
@@ -27,7 +23,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub TensionAlarmInKilogramsIsSentInPoundsAndMustStayBelowTheShutdown()
-        Using Unit As New StandIn(Units:="G"), User = New Hoistman("9500", "1000").When(SetAlarms, Alarms(SetAlarms.TenAlarm, SetAlarms.TenAlarm))
+        Using Unit As New StandIn(Units:="G"), User = New Hoistman("9500", "1000").When(SetAlarms, Hoistman.Pressing(SetAlarms.TenAlarm, SetAlarms.TenAlarm, SetAlarms.ExitButton))
             Unit.Connect()
             TensionUnits = "K"
             TensionSD = "9071"
@@ -41,7 +37,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub MaxDepthAlarmMustBeDeeperThanTheSurfaceAlarm()
-        Using Unit As New StandIn(), User = New Hoistman("50", "20000").When(SetAlarms, Alarms(SetAlarms.MaxDepthAlarmButton, SetAlarms.MaxDepthAlarmButton))
+        Using Unit As New StandIn(), User = New Hoistman("50", "20000").When(SetAlarms, Hoistman.Pressing(SetAlarms.MaxDepthAlarmButton, SetAlarms.MaxDepthAlarmButton, SetAlarms.ExitButton))
             Unit.Connect()
             DepthUnits = "F"
             SurfaceAlarm = "100"
@@ -54,7 +50,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub DraggingTheVolumeSlidersSendsTheMinorAndMajorAlarmGains()
-        Using Unit As New StandIn(), User = New Hoistman().When(SetAlarms, Alarms(SetAlarms.AlarmVolumeButton, SetAlarms.Alarm2VolumeButton)).When(AlarmVolume, Sub(Form)
+        Using Unit As New StandIn(), User = New Hoistman().When(SetAlarms, Hoistman.Pressing(SetAlarms.AlarmVolumeButton, SetAlarms.Alarm2VolumeButton, SetAlarms.ExitButton)).When(AlarmVolume, Sub(Form)
                                                                                                                                                     DragToTwo(AlarmVolume.AxSlider2)
                                                                                                                                                     AlarmVolume.ExitButton.PerformClick()
                                                                                                                                                 End Sub).When(Alarm2Volume, Sub(Form)
@@ -72,7 +68,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub AlarmOffSilencesTheMinorAndMajorAlarms()
-        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetAlarms, Alarms(SetAlarms.AlarmOffButton, SetAlarms.Alarm2OffButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetAlarms, Hoistman.Pressing(SetAlarms.AlarmOffButton, SetAlarms.Alarm2OffButton, SetAlarms.ExitButton))
             Unit.Connect()
             SetAlarms.ShowDialog()
             Unit.WaitFor("COM1 q")
@@ -82,7 +78,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub TestAlarmSoundsTheMinorAndMajorAlarms()
-        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetAlarms, Alarms(SetAlarms.TestAlarmButton, SetAlarms.TestAlarm2Button))
+        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetAlarms, Hoistman.Pressing(SetAlarms.TestAlarmButton, SetAlarms.TestAlarm2Button, SetAlarms.ExitButton))
             Unit.Connect()
             SetAlarms.ShowDialog()
             Unit.WaitFor("COM1 ?")
@@ -92,7 +88,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub TestRelayClosesTheRelayAndOpenRelayOpensIt()
-        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetAlarms, Alarms(SetAlarms.CloseRelayButton, SetAlarms.OpenRelayButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetAlarms, Hoistman.Pressing(SetAlarms.CloseRelayButton, SetAlarms.OpenRelayButton, SetAlarms.ExitButton))
             Unit.Connect()
             SetAlarms.ShowDialog()
             Unit.WaitFor("COM1 r")

@@ -5,15 +5,11 @@
 <Collection("Program")>
 Public Class HelpTests
 
-    Private Shared Function Help(ParamArray Buttons As Button()) As Action(Of Form)
-        Return Hoistman.Pressing(Buttons.Concat({HelpMenu.ExitButton}).ToArray())
-    End Function
-
     <Fact>
     Public Sub ManualOpensTheManualInTheReader()
         Dim Log = Path.GetTempFileName()
         Environment.SetEnvironmentVariable("STAND_IN_LOG", Log)
-        Using User = New Hoistman().When(HelpMenu, Help(HelpMenu.HelpsButton))
+        Using User = New Hoistman().When(HelpMenu, Hoistman.Pressing(HelpMenu.HelpsButton, HelpMenu.ExitButton))
             HelpMenu.ShowDialog()
         End Using
         Environment.SetEnvironmentVariable("STAND_IN_LOG", Nothing)
@@ -25,7 +21,7 @@ Public Class HelpTests
     <Fact>
     Public Sub AboutShowsThisProgramsLevelAndTheUnitsFirmwareLevel()
         Dim Levels As String = ""
-        Using Unit As New StandIn(), User = New Hoistman().When(HelpMenu, Help(HelpMenu.AboutButton)).When(AboutMenu, Sub(Form)
+        Using Unit As New StandIn(), User = New Hoistman().When(HelpMenu, Hoistman.Pressing(HelpMenu.AboutButton, HelpMenu.ExitButton)).When(AboutMenu, Sub(Form)
                                                                                                                   Levels = AboutMenu.HDRevTextBox.Text & " " & AboutMenu.ARevTextBox.Text.Trim()
                                                                                                                   AboutMenu.ExitButton.PerformClick()
                                                                                                               End Sub)
@@ -47,7 +43,7 @@ Public Class HelpTests
 
     Private Shared Function ShownDriveSpace() As String()
         Dim Shown As String() = {}
-        Using User = New Hoistman().When(HelpMenu, Help(HelpMenu.DriveSpaceButton)).When(DriveSpace, Sub(Form)
+        Using User = New Hoistman().When(HelpMenu, Hoistman.Pressing(HelpMenu.DriveSpaceButton, HelpMenu.ExitButton)).When(DriveSpace, Sub(Form)
                                                                                                         Shown = {DriveSpace.TotalSizeTextBox.Text, DriveSpace.FreeSpaceTextBox.Text}
                                                                                                         DriveSpace.ExitButton.PerformClick()
                                                                                                     End Sub)

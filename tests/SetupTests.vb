@@ -5,13 +5,9 @@
 <Collection("Program")>
 Public Class SetupTests
 
-    Private Shared Function Setup(ParamArray Buttons As Button()) As Action(Of Form)
-        Return Hoistman.Pressing(Buttons.Concat({SetupMenu.ExitButton}).ToArray())
-    End Function
-
     <Fact>
     Public Sub EncoderPPRSendsTheNewPulsesPerRevolution()
-        Using Unit As New StandIn(), User = New Hoistman("500").When(SetupMenu, Setup(SetupMenu.EncoderPPRButton))
+        Using Unit As New StandIn(), User = New Hoistman("500").When(SetupMenu, Hoistman.Pressing(SetupMenu.EncoderPPRButton, SetupMenu.ExitButton))
             Unit.Connect()
             SetupMenu.ShowDialog()
             Unit.WaitFor("COM1 P500")
@@ -21,7 +17,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub WheelSizeInMetersIsSentInFeet()
-        Using Unit As New StandIn(Units:="F"), User = New Hoistman("1.5").When(SetupMenu, Setup(SetupMenu.WheelSizeButton))
+        Using Unit As New StandIn(Units:="F"), User = New Hoistman("1.5").When(SetupMenu, Hoistman.Pressing(SetupMenu.WheelSizeButton, SetupMenu.ExitButton))
             Unit.Connect()
             DepthUnits = "M"
             SetupMenu.ShowDialog()
@@ -33,7 +29,7 @@ Public Class SetupTests
     <Fact>
     Public Sub EngMetUnitsShowsTheUnitsTheUnitReports()
         Dim Shown As String = ""
-        Using Unit As New StandIn(Units:="M"), User = New Hoistman().When(SetupMenu, Setup(SetupMenu.EngMetButton)).When(SetUnits, Sub(Units)
+        Using Unit As New StandIn(Units:="M"), User = New Hoistman().When(SetupMenu, Hoistman.Pressing(SetupMenu.EngMetButton, SetupMenu.ExitButton)).When(SetUnits, Sub(Units)
                                                                                                                                 Shown = If(SetUnits.MetersButton1.Checked, "meters", "feet") & If(SetUnits.KGButton.Checked, " kg", " pounds")
                                                                                                                                 SetUnits.ExitButton.PerformClick()
                                                                                                                             End Sub)
@@ -52,7 +48,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub EncoderStatusEnablesAndDisablesEncoder1()
-        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetupMenu, Setup(SetupMenu.EncStatButton)).When(EncoderStatus, Hoistman.Pressing(EncoderStatus.Encoder1Button, EncoderStatus.Encoder1Button, EncoderStatus.ExitButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetupMenu, Hoistman.Pressing(SetupMenu.EncStatButton, SetupMenu.ExitButton)).When(EncoderStatus, Hoistman.Pressing(EncoderStatus.Encoder1Button, EncoderStatus.Encoder1Button, EncoderStatus.ExitButton))
             Unit.Connect()
             Encoder1Enabled = False
             DepthUnits = "F"
@@ -68,7 +64,7 @@ Public Class SetupTests
     <Fact>
     Public Sub EncoderDirectionReversesTheEncoderAndTheSummarySaysSo()
         Dim Summarised As String = ""
-        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Setup(SetupMenu.EncoderDirButton, SetupMenu.SummaryButton)).When(Summary, Sub(Form)
+        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Hoistman.Pressing(SetupMenu.EncoderDirButton, SetupMenu.SummaryButton, SetupMenu.ExitButton)).When(Summary, Sub(Form)
                                                                                                                                                       Summarised = Summary.SummaryTextBox.Text
                                                                                                                                                       Summary.ExitButton.PerformClick()
                                                                                                                                                   End Sub)
@@ -84,7 +80,7 @@ Public Class SetupTests
     <Fact>
     Public Sub SummaryShowsTheSettingsReadFromTheUnitAtStart()
         Dim Summarised As String = ""
-        Using Unit As New StandIn(), User = New Hoistman().When(SetupMenu, Setup(SetupMenu.SummaryButton)).When(Summary, Sub(Form)
+        Using Unit As New StandIn(), User = New Hoistman().When(SetupMenu, Hoistman.Pressing(SetupMenu.SummaryButton, SetupMenu.ExitButton)).When(Summary, Sub(Form)
                                                                                                                       Summarised = Summary.SummaryTextBox.Text
                                                                                                                       Summary.ExitButton.PerformClick()
                                                                                                                   End Sub)
@@ -104,7 +100,7 @@ Public Class SetupTests
     <Fact>
     Public Sub MajorMarksFromTheUnitShowInTheMarkBoxAndTheMarkTable()
         Dim Table As String = ""
-        Using Unit As New StandIn(6000), User = New Hoistman().When(SetupMenu, Setup(SetupMenu.MarkTableButton)).When(MarkTable, Sub(Form)
+        Using Unit As New StandIn(6000), User = New Hoistman().When(SetupMenu, Hoistman.Pressing(SetupMenu.MarkTableButton, SetupMenu.ExitButton)).When(MarkTable, Sub(Form)
                                                                                                                              Table = MarkTable.MarkTextBox.Text
                                                                                                                              MarkTable.ExitButton.PerformClick()
                                                                                                                          End Sub)
@@ -119,7 +115,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub RestoreDefaultsSendsItsCommandAndReloadsTheDefaults()
-        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Setup(SetupMenu.RestoreDefaultsButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Hoistman.Pressing(SetupMenu.RestoreDefaultsButton, SetupMenu.ExitButton))
             Unit.Connect()
             EncoderPPR = "500"
             SetupMenu.ShowDialog()
@@ -130,7 +126,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub MarkSpacingSends25MetersInMetersAndRefuses100FeetThere()
-        Using Unit As New StandIn(Units:="F"), User = New Hoistman("25", "100").When(SetupMenu, Setup(SetupMenu.MarkSpacingButton, SetupMenu.MarkSpacingButton))
+        Using Unit As New StandIn(Units:="F"), User = New Hoistman("25", "100").When(SetupMenu, Hoistman.Pressing(SetupMenu.MarkSpacingButton, SetupMenu.MarkSpacingButton, SetupMenu.ExitButton))
             Unit.Connect()
             DepthUnits = "M"
             SetupMenu.ShowDialog()
@@ -144,7 +140,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub MajorMarkDisableSendsItsCommandAndTheMainWindowSaysSo()
-        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Setup(SetupMenu.DblMarkButton)).When(DoubleMarkEnable, Hoistman.Pressing(DoubleMarkEnable.MajorMarkEnableButton, DoubleMarkEnable.ExitButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Hoistman.Pressing(SetupMenu.DblMarkButton, SetupMenu.ExitButton)).When(DoubleMarkEnable, Hoistman.Pressing(DoubleMarkEnable.MajorMarkEnableButton, DoubleMarkEnable.ExitButton))
             Unit.Connect()
             MajorMarkEnable = True
             SetupMenu.ShowDialog()
@@ -156,7 +152,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub RelaySettingClosesTheRelayOnAllMarks()
-        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Setup(SetupMenu.RelaySettingButton)).When(RelaySetting, Hoistman.Pressing(RelaySetting.RelaySettingButton, RelaySetting.ExitButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Hoistman.Pressing(SetupMenu.RelaySettingButton, SetupMenu.ExitButton)).When(RelaySetting, Hoistman.Pressing(RelaySetting.RelaySettingButton, RelaySetting.ExitButton))
             Unit.Connect()
             CloseRelayOnMajorMarks = True
             SetupMenu.ShowDialog()
@@ -167,7 +163,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub SetupOpensTensionAlarmsDepthAndHelp()
-        Using User = New Hoistman().When(SetupMenu, Setup(SetupMenu.TensionButton, SetupMenu.AlarmButton, SetupMenu.DepthButton, SetupMenu.HelpsButton)).When(TensionSettings).When(SetAlarms).When(DepthMenu).When(HelpMenu)
+        Using User = New Hoistman().When(SetupMenu, Hoistman.Pressing(SetupMenu.TensionButton, SetupMenu.AlarmButton, SetupMenu.DepthButton, SetupMenu.HelpsButton, SetupMenu.ExitButton)).When(TensionSettings).When(SetAlarms).When(DepthMenu).When(HelpMenu)
             SetupMenu.ShowDialog()
             Assert.Equal({SetupMenu, TensionSettings, SetAlarms, DepthMenu, HelpMenu}, User.Seen.ToArray())
         End Using

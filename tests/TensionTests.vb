@@ -5,13 +5,9 @@
 <Collection("Program")>
 Public Class TensionTests
 
-    Private Shared Function Tension(ParamArray Buttons As Button()) As Action(Of Form)
-        Return Hoistman.Pressing(Buttons.Concat({TensionSettings.ExitButton}).ToArray())
-    End Function
-
     <Fact>
     Public Sub Tension1CalibrationZeroesTension1()
-        Using Unit As New StandIn(), User = New Hoistman().When(TensionSettings, Tension(TensionSettings.TenCalButton)).When(CalibrateTension, Hoistman.Pressing(CalibrateTension.TenZeroButton, CalibrateTension.ExitButton))
+        Using Unit As New StandIn(), User = New Hoistman().When(TensionSettings, Hoistman.Pressing(TensionSettings.TenCalButton, TensionSettings.ExitButton)).When(CalibrateTension, Hoistman.Pressing(CalibrateTension.TenZeroButton, CalibrateTension.ExitButton))
             Unit.Connect()
             TensionSettings.ShowDialog()
             Unit.WaitFor("COM1 o")
@@ -20,7 +16,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension2CalibrationZeroesTension2OnTheBoard()
-        Using Unit As New StandIn(), User = New Hoistman().When(TensionSettings, Tension(TensionSettings.Ten2CalButton)).When(CalibrateTension2, Hoistman.Pressing(CalibrateTension2.TenZeroButton, CalibrateTension2.ExitButton))
+        Using Unit As New StandIn(), User = New Hoistman().When(TensionSettings, Hoistman.Pressing(TensionSettings.Ten2CalButton, TensionSettings.ExitButton)).When(CalibrateTension2, Hoistman.Pressing(CalibrateTension2.TenZeroButton, CalibrateTension2.ExitButton))
             Unit.Connect()
             Unit.ConnectTension2()
             TensionSettings.ShowDialog()
@@ -30,7 +26,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension1ScaleSetsTheBarToTheChosenPounds()
-        Using User = New Hoistman().When(TensionSettings, Tension(TensionSettings.TenScaleButton)).When(SetTensionScale, Sub(Form)
+        Using User = New Hoistman().When(TensionSettings, Hoistman.Pressing(TensionSettings.TenScaleButton, TensionSettings.ExitButton)).When(SetTensionScale, Sub(Form)
                                                                                                                       SetTensionScale.BarScale0_5000.Checked = True
                                                                                                                       SetTensionScale.ExitButton.PerformClick()
                                                                                                                   End Sub)
@@ -44,7 +40,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension2ScaleSetsTheBarToTheChosenKilograms()
-        Using User = New Hoistman().When(TensionSettings, Tension(TensionSettings.Ten2ScaleButton)).When(SetTensionScale2, Sub(Form)
+        Using User = New Hoistman().When(TensionSettings, Hoistman.Pressing(TensionSettings.Ten2ScaleButton, TensionSettings.ExitButton)).When(SetTensionScale2, Sub(Form)
                                                                                                                         SetTensionScale2.BarScale0_10000.Checked = True
                                                                                                                         SetTensionScale2.ExitButton.PerformClick()
                                                                                                                     End Sub)
@@ -59,7 +55,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension1StatusEnablesTension1AndTheMainWindowShowsItsBar()
-        Using Unit As New StandIn(), User = New Hoistman("yes").When(TensionSettings, Tension(TensionSettings.Tension1StatusButton)).When(Tension1Status, Hoistman.Pressing(Tension1Status.Tension1Button, Tension1Status.ExitButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension1StatusButton, TensionSettings.ExitButton)).When(Tension1Status, Hoistman.Pressing(Tension1Status.Tension1Button, Tension1Status.ExitButton))
             Unit.Connect()
             Tension1Enabled = False
             TensionSettings.ShowDialog()
@@ -71,7 +67,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension1StatusMilliampModeTurnsVoltsFullscaleOff()
-        Using Unit As New StandIn(), User = New Hoistman().When(TensionSettings, Tension(TensionSettings.Tension1StatusButton)).When(Tension1Status, Sub(Form)
+        Using Unit As New StandIn(), User = New Hoistman().When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension1StatusButton, TensionSettings.ExitButton)).When(Tension1Status, Sub(Form)
                                                                                                                                          Tension1Status.MARadioButton.Checked = True
                                                                                                                                          Tension1Status.ExitButton.PerformClick()
                                                                                                                                      End Sub)
@@ -90,7 +86,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension2StatusOpensCom2AndSendsTheFullscaleThenClosesIt()
-        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(TensionSettings, Tension(TensionSettings.Tension2StatusButton)).When(Tension2Status, Hoistman.Pressing(Tension2Status.Tension2Button, Tension2Status.Tension2Button, Tension2Status.ExitButton))
+        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension2StatusButton, TensionSettings.ExitButton)).When(Tension2Status, Hoistman.Pressing(Tension2Status.Tension2Button, Tension2Status.Tension2Button, Tension2Status.ExitButton))
             Unit.Connect()
             Tension2Enabled = False
             Fullscale2 = "6500"
@@ -106,7 +102,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension1FullscaleSendsThePounds()
-        Using Unit As New StandIn(), User = New Hoistman("15000").When(TensionSettings, Tension(TensionSettings.Tension1FullscaleButton))
+        Using Unit As New StandIn(), User = New Hoistman("15000").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension1FullscaleButton, TensionSettings.ExitButton))
             Unit.Connect()
             TensionSettings.ShowDialog()
             Unit.WaitFor("COM1 a15000")
@@ -115,7 +111,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension2FullscaleSendsFiveDigitsToTheBoard()
-        Using Unit As New StandIn(), User = New Hoistman("6000").When(TensionSettings, Tension(TensionSettings.Tension2FullscaleButton))
+        Using Unit As New StandIn(), User = New Hoistman("6000").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension2FullscaleButton, TensionSettings.ExitButton))
             Unit.Connect()
             Unit.ConnectTension2()
             TensionSettings.ShowDialog()
@@ -125,7 +121,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub Tension2SensitivityIsSentInThousandthsAndRefusedOutOfRange()
-        Using Unit As New StandIn(), User = New Hoistman("6", "2.5").When(TensionSettings, Tension(TensionSettings.Tension2SensitivityButton, TensionSettings.Tension2SensitivityButton))
+        Using Unit As New StandIn(), User = New Hoistman("6", "2.5").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension2SensitivityButton, TensionSettings.Tension2SensitivityButton, TensionSettings.ExitButton))
             Unit.Connect()
             Unit.ConnectTension2()
             TensionSettings.ShowDialog()
@@ -137,7 +133,7 @@ Public Class TensionTests
 
     <Fact>
     Public Sub VoltsFullscaleSendsTheVolts()
-        Using Unit As New StandIn(), User = New Hoistman("2.5").When(TensionSettings, Tension(TensionSettings.VoltsFullscaleButton))
+        Using Unit As New StandIn(), User = New Hoistman("2.5").When(TensionSettings, Hoistman.Pressing(TensionSettings.VoltsFullscaleButton, TensionSettings.ExitButton))
             Unit.Connect()
             TensionSettings.VoltsFullscaleButton.Enabled = True
             TensionSettings.ShowDialog()
