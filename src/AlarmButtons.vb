@@ -38,7 +38,7 @@ Partial Public Class AlarmButtons
                 SurfaceAlarm = GetInput.NewValue.Text
                 ' If the current depth is already shallower than the new surface limit, the depth
                 ' alarm and surface shutdown are both disarmed.
-                If Val(DEPTH) < SurfaceAlarm Then
+                If Val(DEPTH) < Val(SurfaceAlarm) Then
                     DepthAlarmArmed = False
                     SurfaceShutdownArmed = False
                 End If
@@ -408,7 +408,7 @@ Partial Public Class AlarmButtons
         If UpdateData Then
             ' The limit must be strictly deeper than the surface alarm. 9144 m × 3.2808399 ≈ 30000
             ' ft, matching the imperial limit.
-            If Val(GetInput.NewValue.Text) > SurfaceAlarm And Val(GetInput.NewValue.Text) <= MaxRange Then
+            If Val(GetInput.NewValue.Text) > Val(SurfaceAlarm) And Val(GetInput.NewValue.Text) <= MaxRange Then
                 MaxDepthAlarm = GetInput.NewValue.Text
                 Dim MaxDepthAlarmToSend As String
                 If DepthUnits = "M" Then

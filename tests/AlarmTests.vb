@@ -22,6 +22,18 @@ Public Class AlarmTests
     End Sub
 
     <Fact>
+    Public Sub ABlankSurfaceAlarmIsSentAsItIsAndMaxDepthStillAcceptsADepth()
+        Using Unit As New StandIn(), User = New Hoistman("1DEL", "20000").When(SetAlarms, Hoistman.Pressing(SetAlarms.SurfAlarm, SetAlarms.MaxDepthAlarmButton, SetAlarms.ExitButton))
+            Unit.Connect()
+            DepthUnits = "F"
+            SetAlarms.ShowDialog()
+            Unit.WaitFor("COM1 l20000")
+            Assert.Equal({"COM1 A", "COM1 l20000"}, Unit.Commands())
+            Assert.Empty(User.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TensionAlarmInKilogramsIsSentInPoundsAndMustStayBelowTheShutdown()
         Using Unit As New StandIn(Units:="G"), User = New Hoistman("9500", "1000").When(SetAlarms, Hoistman.Pressing(SetAlarms.TenAlarm, SetAlarms.TenAlarm, SetAlarms.ExitButton))
             Unit.Connect()
