@@ -21,8 +21,11 @@ if [ "${1:-}" != "--no-unit" ]; then
 fi
 cd run
 exe="../src/bin/Debug/net48/Hoistman Display.exe"
+# Mono names every other process after the runtime's file: a runtime named after the program lets
+# the program see a second copy of itself and refuse it.
+cp "$(readlink -f "$(command -v mono)")" "Hoistman Display"
 if [ -n "${DISPLAY:-}" ]; then
-  MONO_IOMAP=all mono "$exe"
+  MONO_IOMAP=all "./Hoistman Display" "$exe"
 else
-  MONO_IOMAP=all xvfb-run -a mono "$exe"
+  MONO_IOMAP=all xvfb-run -a "./Hoistman Display" "$exe"
 fi

@@ -7,20 +7,36 @@ Public Class UnitTests
     ReadOnly Queries As String() = {"CA", "CF", "CJ", "CN", "CI", "CK", "CL", "CM", "CB", "CO", "CC", "CV", "CY", "C$", "C#", "C~", "C?", "C!", "C@", "C=", "C+"}
 
     ''' <summary>
-    ''' The whole program in its own process, as the start command runs it, with an IXDEZA.DAT
-    ''' that enables tension 2; the line runs at 6000 ft/min, so a 100 ft mark passes each second.
+    ''' Starts the whole program in its own process in Folder, as the start command runs it: by a
+    ''' copy of Mono's runtime named after the program, with MONO_IOMAP=all.
+    ''' </summary>
+    Private Shared Function StartProgram(Folder As String) As Process
+        Dim Runtime = Path.Combine(Folder, "Hoistman Display")
+        If Not File.Exists(Runtime) Then File.Copy(Process.GetCurrentProcess().MainModule.FileName, Runtime)
+        Dim Start As New ProcessStartInfo(Runtime, """" & GetType(MainModule).Assembly.Location & """") With {.UseShellExecute = False, .WorkingDirectory = Folder}
+        Start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Return Process.Start(Start)
+    End Function
+
+    ''' <summary>A new working folder holding a folder C:, which MONO_IOMAP=all takes for drive C:.</summary>
+    Private Shared Function NewFolder() As String
+        NewFolder = Path.Combine(Path.GetTempPath(), "hoistman-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(NewFolder, "C:"))
+    End Function
+
+    ''' <summary>
+    ''' The whole program with an IXDEZA.DAT that enables tension 2; the line runs at 6000
+    ''' ft/min, so a 100 ft mark passes each second.
     ''' </summary>
     <Fact>
     Public Sub ConnectedStartReadsTheSettingsSetsUpTension2AndLogsRowsAndMarks()
         Using Unit As New StandIn(6000, 2500, 1500)
-            Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "hoistman-" & Guid.NewGuid().ToString("N"))).FullName
-            Dim Drive = Directory.CreateDirectory(Path.Combine(Folder, "C:")).FullName
+            Dim Folder = NewFolder()
+            Dim Drive = Path.Combine(Folder, "C:")
             ' Tension 1 and 2 scales, minor and major alarm sliders, gain, trigger, tension 2
             ' enabled, its fullscale and its sensitivity.
             File.WriteAllText(Path.Combine(Drive, "IXDEZA.DAT"), "5000,5000,3.3,3.3,5,800,1,6500,2" & vbCrLf)
-            Dim Start As New ProcessStartInfo("mono", """" & GetType(MainModule).Assembly.Location & """") With {.UseShellExecute = False, .WorkingDirectory = Folder}
-            Start.EnvironmentVariables("MONO_IOMAP") = "all"
-            Using Program = Process.Start(Start)
+            Using Program = StartProgram(Folder)
                 Try
                     Unit.WaitFor("COM2 S", 20)
                     StandIn.WaitUntil(Function() Hoistman.ReadLog(Path.Combine(Drive, "MMKLOG0.TXT")).Contains("*  200"), 20)
@@ -36,6 +52,33 @@ Public Class UnitTests
             Assert.Contains("*  200", Marks)
             ' Rows carry the unit's D reply: depth, speed, tension 1, then tension 2 from the board.
             Assert.Matches("\d\d:\d\d:\d\d E.D0\+ *\d+\.\d 6000\.0   2500  1500", File.ReadAllText(Path.Combine(Drive, "ACMULOG0.TXT")))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A second copy, started while the first runs, finds it, stops at its message and sends the
+    ''' unit no start-up query.
+    ''' </summary>
+    <Fact>
+    Public Sub ASecondCopyIsRefusedAndSendsTheUnitNoQuery()
+        Using Unit As New StandIn()
+            Dim Folder = NewFolder()
+            Using First = StartProgram(Folder)
+                Try
+                    Unit.WaitFor("COM1 C+", 20)
+                    Using Second = StartProgram(Folder)
+                        Try
+                            StandIn.WaitUntil(Function() Unit.Commands().Count(Function(Line) Line = "COM1 CA") > 1, 10)
+                            Assert.False(Second.HasExited)
+                        Finally
+                            Second.Kill()
+                        End Try
+                    End Using
+                Finally
+                    First.Kill()
+                End Try
+            End Using
+            Assert.Single(Unit.Commands(), Function(Line) Line = "COM1 CA")
         End Using
     End Sub
 
