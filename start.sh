@@ -23,7 +23,7 @@ cd run
 exe="../src/bin/Debug/net48/Hoistman Display.exe"
 # Mono names every other process after the runtime's file: a runtime named after the program lets
 # the program see a second copy of itself and refuse it.
-cp "$(readlink -f "$(command -v mono)")" "Hoistman Display"
+[ -e "Hoistman Display" ] || cp "$(readlink -f "$(command -v mono)")" "Hoistman Display"
 if [ -n "${DISPLAY:-}" ]; then
   MONO_IOMAP=all "./Hoistman Display" "$exe"
 else
