@@ -17,8 +17,14 @@ Public Class Hoistman
     Private WithEvents Clock As New Timer With {.Interval = 50}
 
     Shared Sub New()
-        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "hoistman-" & Guid.NewGuid().ToString("N"), "C:")).Parent.FullName
+        Environment.CurrentDirectory = NewFolder()
     End Sub
+
+    ''' <summary>A new working folder holding a folder C:, which MONO_IOMAP=all takes for drive C:.</summary>
+    Public Shared Function NewFolder() As String
+        NewFolder = Path.Combine(Path.GetTempPath(), "hoistman-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(NewFolder, "C:"))
+    End Function
 
     Public Sub New(ParamArray answers As String())
         For Each answer In answers

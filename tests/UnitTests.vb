@@ -18,12 +18,6 @@ Public Class UnitTests
         Return Process.Start(Start)
     End Function
 
-    ''' <summary>A new working folder holding a folder C:, which MONO_IOMAP=all takes for drive C:.</summary>
-    Private Shared Function NewFolder() As String
-        NewFolder = Path.Combine(Path.GetTempPath(), "hoistman-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(NewFolder, "C:"))
-    End Function
-
     ''' <summary>
     ''' The whole program with an IXDEZA.DAT that enables tension 2; the line runs at 6000
     ''' ft/min, so a 100 ft mark passes each second.
@@ -31,7 +25,7 @@ Public Class UnitTests
     <Fact>
     Public Sub ConnectedStartReadsTheSettingsSetsUpTension2AndLogsRowsAndMarks()
         Using Unit As New StandIn(6000, 2500, 1500)
-            Dim Folder = NewFolder()
+            Dim Folder = Hoistman.NewFolder()
             Dim Drive = Path.Combine(Folder, "C:")
             ' Tension 1 and 2 scales, minor and major alarm sliders, gain, trigger, tension 2
             ' enabled, its fullscale and its sensitivity.
@@ -62,7 +56,7 @@ Public Class UnitTests
     <Fact>
     Public Sub ASecondCopyIsRefusedAndSendsTheUnitNoQuery()
         Using Unit As New StandIn()
-            Dim Folder = NewFolder()
+            Dim Folder = Hoistman.NewFolder()
             Using First = StartProgram(Folder)
                 Try
                     Unit.WaitFor("COM1 C+", 20)
