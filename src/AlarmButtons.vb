@@ -32,8 +32,7 @@ Partial Public Class AlarmButtons
         End If
         GetInput.ShowDialog()
         If UpdateData Then
-            ' Val reads empty or non-numeric text as 0, which this 0 minimum accepts. The entered
-            ' text itself is what gets stored in SurfaceAlarm.
+            ' An entry of 0 is accepted. The number entered is what gets stored in SurfaceAlarm.
             If Val(GetInput.NewValue.Text) >= 0 And Val(GetInput.NewValue.Text) <= MaxRange Then
                 SurfaceAlarm = GetInput.NewValue.Text
                 ' If the current depth is already shallower than the new surface limit, the depth

@@ -20,8 +20,7 @@ Public Class DepthForm
         GetInput.Note.Text = "Valid Range: -9999.9 -> 99999.8"
         GetInput.ShowDialog()
         If UpdateData Then
-            ' The bounds are exclusive, so -10000 and 100000 themselves are refused. Val reads
-            ' only a leading number, so text with none counts as 0 and passes.
+            ' The bounds are exclusive, so -10000 and 100000 themselves are refused.
             If Val(GetInput.NewValue.Text) > -10000 And Val(GetInput.NewValue.Text) < 100000 Then
                 DEPTH = GetInput.NewValue.Text
                 ' A depth at or below the surface alarm arms the depth alarm and disarms surface

@@ -32,14 +32,16 @@ Public Class InputDataForm
     End Sub
 
     Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
-        ' NewValue.Text is empty only until the first key press, because every key assigns the
-        ' whole space-padded buffer.
-        If NewValue.Text <> "" Then
+        ' Only an entry holding a digit counts: a blank buffer, a lone minus sign or a point is no
+        ' number. Callers check, store and send what Val reads, so that number is handed back,
+        ' without the padding or anything typed after it: "5000lb" gives "5000".
+        If NewValue.Text Like "*#*" Then
+            NewValue.Text = Str(Val(NewValue.Text)).Trim
             UpdateData = True
         Else
             UpdateData = False
         End If
-        ' The flag is set before Close, and only a non-empty entry sets it.
+        ' The flag is set before Close, and only an entry holding a number sets it.
         Me.Close()
 
     End Sub

@@ -373,9 +373,9 @@ Public Class MMDForm
     End Sub
 
     ''' <summary>
-    ''' Val reads only the leading number and ignores the unit letter. For example "50F" gives 50,
-    ''' "100F" gives 100 and "20M" gives 20. Empty or non-numeric input gives 0 and falls through to
-    ''' the 10Mt branch.
+    ''' The keypad hands back only the leading number and drops a typed unit letter. For example
+    ''' "50F" gives 50, "100F" gives 100 and "20M" gives 20. Anything below 20, 0 included, falls
+    ''' through to the 10Mt branch.
     ''' </summary>
     Private Sub MarkSpacingButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MarkSpacingButton.Click
 

@@ -31,8 +31,7 @@ Public Class SetupButtonsForm
         GetInput.ShowDialog()
         ' UpdateData is read after GetInput closes. When it is False, nothing is stored or sent.
         If (UpdateData) Then
-            ' Empty or non-numeric input reads as 0 through Val, so it fails the lower bound of 1
-            ' and shows the range error.
+            ' An entry of 0 fails the lower bound of 1 and shows the range error.
             If (Val(GetInput.NewValue.Text) >= 1 And Val(GetInput.NewValue.Text) <= 2000) Then
                 ' EncoderPPR takes the new value whether or not the command below goes out.
                 EncoderPPR = GetInput.NewValue.Text
@@ -42,10 +41,9 @@ Public Class SetupButtonsForm
                 If (Not TimeDrive) Then
                     TimeDrive = True
                     oCP.ClearBothBuffers()
-                    ' Str and Val always use a period as the decimal point, whatever the Windows
-                    ' culture. Str gives a positive number a leading space, which Trim removes so
-                    ' the command reads P500 and not "P 500". Val stops at the first character it
-                    ' can't parse, so "1,5" reads as 1, and empty or non-numeric text reads as 0.
+                    ' EncoderPPR holds the number the keypad read with Val and wrote back with Str,
+                    ' so it has a period as the decimal point, whatever the Windows culture, and
+                    ' "1,5" was read as 1. Trim keeps the command P500 and not "P 500".
                     WritePort = "P" & EncoderPPR.Trim
                     Dim message As Byte()
                     Dim encoder As New System.Text.ASCIIEncoding
@@ -555,9 +553,9 @@ Public Class SetupButtonsForm
         If (UpdateData) Then
             ' Mark spacing is chosen by thresholds, not by exact match. 100 or more gives 100Ft
             ' (English only). 50 to below 100 gives 50Mt or 50Ft. 25 to below 50 gives 25Mt and 20
-            ' to below 25 gives 20Mt (both metric only). Anything below 20, including 0 or empty
-            ' text, gives 10Mt (metric only). For example, 30 in metric mode selects 25Mt and
-            ' sends XF, and 75 in English mode selects 50Ft and sends XG.
+            ' to below 25 gives 20Mt (both metric only). Anything below 20, including 0, gives
+            ' 10Mt (metric only). For example, 30 in metric mode selects 25Mt and sends XF, and 75
+            ' in English mode selects 50Ft and sends XG.
             If (Val(GetInput.NewValue.Text) >= 100) Then
                 If (DepthUnits = "F") Then
                     StateChange = True

@@ -29,7 +29,7 @@ Partial Public Class StretchParamsForm
 		GetInput.ShowDialog()
 
 		If UpdateData = True Then
-			' Val returns 0 for text that is not a number, so such entries fail the lower bound.
+			' An entry of 0 fails the lower bound.
 			If (Val(GetInput.NewValue.Text) >= Lowend) And (Val(GetInput.NewValue.Text) <= Highend) Then
 				'Update the memory variable
 				ToolWeight = GetInput.NewValue.Text

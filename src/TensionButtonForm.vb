@@ -94,8 +94,8 @@ Partial Public Class TensionButtonForm
         GetInput.NewLabel.Text = "Set Sheave (LC Angle) Factor (0-3)"
         GetInput.ShowDialog()
         If UpdateData Then
-            ' Val reads only the leading number, and empty or non-numeric text reads as 0. Here
-            ' that 0 passes the 0-3 check, while the 1-based checks elsewhere reject it.
+            ' An entry of 0 passes the 0-3 check here, while the 1-based checks elsewhere reject
+            ' it.
             If Val(GetInput.NewValue.Text) >= 0 And Val(GetInput.NewValue.Text) <=
               3 Then
 

@@ -22,13 +22,15 @@ Public Class AlarmTests
     End Sub
 
     <Fact>
-    Public Sub ABlankSurfaceAlarmIsSentAsItIsAndMaxDepthStillAcceptsADepth()
+    Public Sub ABlankSurfaceAlarmIsNotTakenAndMaxDepthStillAcceptsADepth()
         Using Unit As New StandIn(), User = New Hoistman("1DEL", "20000").When(SetAlarms, Hoistman.Pressing(SetAlarms.SurfAlarm, SetAlarms.MaxDepthAlarmButton, SetAlarms.ExitButton))
             Unit.Connect()
             DepthUnits = "F"
+            SurfaceAlarm = "100"
             SetAlarms.ShowDialog()
             Unit.WaitFor("COM1 l20000")
-            Assert.Equal({"COM1 A", "COM1 l20000"}, Unit.Commands())
+            Assert.Equal({"COM1 l20000"}, Unit.Commands())
+            Assert.Equal("100", SurfaceAlarm)
             Assert.Empty(User.Messages)
         End Using
     End Sub

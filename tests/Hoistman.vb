@@ -2,7 +2,8 @@
 ''' Plays the hoistman at the screen while a test runs the program: answers the keypad (GetInput)
 ''' and the yes/no dialog (Respond) from a queue, notes and dismisses message boxes, and runs the
 ''' step given for a form each time it is seen shown. It works from a timer, which ticks inside
-''' every modal loop. A keypad answer's keys are its characters, and DEL. An empty queue cancels
+''' every modal loop. A keypad answer's keys are its characters, and DEL; an answer holding a
+''' character that no key has is typed into the entry box instead. An empty queue cancels
 ''' the keypad and answers no. The first one made moves the tests into a fresh working folder
 ''' holding a folder C:, which MONO_IOMAP=all takes for drive C:.
 ''' </summary>
@@ -57,9 +58,14 @@ Public Class Hoistman
             If answer Is Nothing Then
                 GetInput.CancelButtonIn.PerformClick()
             Else
-                For Each key In Text.RegularExpressions.Regex.Matches(answer, "DEL|.").Cast(Of Text.RegularExpressions.Match)().Select(Function(Match) Match.Value)
-                    GetInput.Controls.OfType(Of Button)().First(Function(b) b.Text = key).PerformClick()
-                Next
+                Dim Keys = Text.RegularExpressions.Regex.Matches(answer, "DEL|.").Cast(Of Text.RegularExpressions.Match)().Select(Function(Match) GetInput.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = Match.Value)).ToArray()
+                If Keys.Contains(Nothing) Then
+                    GetInput.NewValue.Text = answer
+                Else
+                    For Each Key In Keys
+                        Key.PerformClick()
+                    Next
+                End If
                 GetInput.OKButton.PerformClick()
             End If
         ElseIf Top Is Respond Then

@@ -110,12 +110,14 @@ Public Class TensionTests
     End Sub
 
     <Fact>
-    Public Sub Tension2FullscaleSendsFiveDigitsToTheBoard()
-        Using Unit As New StandIn(), User = New Hoistman("6000").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension2FullscaleButton, TensionSettings.ExitButton))
+    Public Sub Tension2FullscaleSendsFiveDigitsToTheBoardAndATypedUnitIsDropped()
+        Using Unit As New StandIn(), User = New Hoistman("6000", "5000lb").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension2FullscaleButton, TensionSettings.Tension2FullscaleButton, TensionSettings.ExitButton))
             Unit.Connect()
             Unit.ConnectTension2()
             TensionSettings.ShowDialog()
             Unit.WaitFor("COM2 06000f")
+            Unit.WaitFor("COM2 05000f")
+            Assert.Equal("5000", Fullscale2)
         End Using
     End Sub
 
