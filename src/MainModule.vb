@@ -786,8 +786,8 @@ Module MainModule
 
             PgmCounter = 0
             Do
-                ' A "-1" reply lands in the Else branch. If all tries fail, DisableMark ends as
-                ' "50Ft" rather than the "100Ft" set in SetDefaultParameters.
+                ' A "-1" reply changes nothing, so if all tries fail DisableMark keeps the "100Ft"
+                ' set in SetDefaultParameters.
                 ParamVariable = GetParameters("CJ", 1)      'Disable Mark distance
                 If ParamVariable = "0" Then
                     DisableMark = "100Ft"
@@ -804,7 +804,7 @@ Module MainModule
                 ElseIf ParamVariable = "4" Then
                     DisableMark = "25Mt"
                     SetMMD.OffMarkBox.Text = DisableMark
-                Else
+                ElseIf ParamVariable <> "-1" Then
                     DisableMark = "50Ft"
                     SetMMD.OffMarkBox.Text = DisableMark
                 End If
@@ -813,8 +813,8 @@ Module MainModule
 
             PgmCounter = 0
             Do
-                ' Any reply other than "1", including "-1" after ten failed tries, selects meters
-                ' and replaces the feet default.
+                ' Any reply other than "1" selects meters. A "-1" reply changes nothing, so if all
+                ' ten tries fail the feet default stays.
                 ParamVariable = GetParameters("CN", 1)      'Current Length Unit
                 If ParamVariable = "1" Then
                     DepthUnits = "F"
@@ -825,7 +825,7 @@ Module MainModule
                     End If
                     OScope.LineSpeedLabel.Text = "SPEED  (fpm)"
                     SetUnits.FeetButton.Checked = True       'Change the highlight on Setup Units menu
-                Else
+                ElseIf ParamVariable <> "-1" Then
                     DepthUnits = "M"
                     If Encoder1Enabled Then
                         OScope.DepthLabel.Text = "ENCODER DEPTH (meters)"
@@ -1029,13 +1029,13 @@ Module MainModule
             PgmCounter = 0
             Do
                 ParamVariable = GetParameters("C@", 1)      'Major Mark Enable
-                ' The Else branch also runs on "-1", so ten failed tries end with major marks
-                ' disabled.
+                ' A "-1" reply changes nothing, so ten failed tries leave major marks enabled as
+                ' SetDefaultParameters set them.
                 If ParamVariable = "1" Then
                     MajorMarkEnable = True
                     DoubleMarkEnable.MajorMarkEnableTextBox.Text = "Enabled"
                     OScope.MajorMarkDisabledLabel.Visible = False
-                Else
+                ElseIf ParamVariable <> "-1" Then
                     MajorMarkEnable = False
                     DoubleMarkEnable.MajorMarkEnableTextBox.Text = "Disabled"
                     OScope.MajorMarkDisabledLabel.Visible = True
@@ -1055,12 +1055,12 @@ Module MainModule
             PgmCounter = 0
             Do
                 ParamVariable = GetParameters("C+", 1)      'CloseRelayOnMajorMarks
-                ' The Else branch also runs on "-1", so ten failed tries end with the relay
-                ' closing on all marks.
+                ' A "-1" reply changes nothing, so ten failed tries leave the relay closing on
+                ' major marks only as SetDefaultParameters set it.
                 If ParamVariable = "1" Then
                     CloseRelayOnMajorMarks = True
                     RelaySetting.CloseRelayOnTextBox.Text = "Major Marks Only"
-                Else
+                ElseIf ParamVariable <> "-1" Then
                     CloseRelayOnMajorMarks = False
                     RelaySetting.CloseRelayOnTextBox.Text = "All Marks"
                 End If

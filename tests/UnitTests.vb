@@ -76,6 +76,54 @@ Public Class UnitTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A unit whose firmware answers every query with "x" but never answers those in Silent: one
+    ''' connection on a free loopback port, which COM1 names.
+    ''' </summary>
+    Private Shared Function QuietUnit(ParamArray Silent As String()) As Net.Sockets.TcpListener
+        Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Listener.Start()
+        Environment.SetEnvironmentVariable("COM1", "127.0.0.1:" & CType(Listener.LocalEndpoint, Net.IPEndPoint).Port)
+        Dim Firmware As New Threading.Thread(Sub()
+                                                 Using Client = Listener.AcceptTcpClient()
+                                                     Dim Stream = Client.GetStream(), Query = "", One = Stream.ReadByte()
+                                                     ' Each query ends at its carriage return.
+                                                     Do Until One < 0
+                                                         If One <> 13 Then
+                                                             Query &= ChrW(One)
+                                                         Else
+                                                             If Not Silent.Contains(Query) Then Stream.WriteByte(AscW("x"c))
+                                                             Query = ""
+                                                         End If
+                                                         One = Stream.ReadByte()
+                                                     Loop
+                                                 End Using
+                                             End Sub) With {.IsBackground = True}
+        Firmware.Start()
+        Return Listener
+    End Function
+
+    <Fact>
+    Public Sub SettingsTheUnitDoesNotAnswerKeepTheirDefaults()
+        Dim Listener = QuietUnit("CN", "CJ", "C@", "C+")
+        Try
+            SetDefaultParameters()
+            CommMenu.CommConnect_Click(Nothing, Nothing)
+            GetParametersCaller()
+            Assert.Equal("F", DepthUnits)
+            Assert.Equal("SPEED  (fpm)", OScope.LineSpeedLabel.Text)
+            Assert.Equal("100Ft", DisableMark)
+            Assert.True(MajorMarkEnable)
+            Assert.True(CloseRelayOnMajorMarks)
+        Finally
+            oCP.Close()
+            CommMenu.CommPortOpen = False
+            Listener.Stop()
+            Environment.SetEnvironmentVariable("COM1", Nothing)
+            SetDefaultParameters()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub APollShowsDepthSpeedAndTensionAndTurnsTheBarRedAtTheTensionAlarm()
         Using Unit As New StandIn(120, 2500), User As New Hoistman()
