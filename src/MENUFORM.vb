@@ -1016,9 +1016,8 @@ Public Class MenuForm
         GetInput.ShowDialog()
         ' Nothing changes unless UpdateData is True after the dialog closes. 100 or more selects
         ' 100 ft (feet mode only, "XC"). 50 to 99 selects 50 m (metric only, "XL"). Anything
-        ' lower, including text that Val reads as 0, selects 25 m (metric only, "XT"). For
-        ' example, 75 gives 50. DisableMark also sets the multiplier used for mark depths in
-        ' Timer1.
+        ' lower, including 0, selects 25 m (metric only, "XF"). For example, 75 gives 50.
+        ' DisableMark also sets the multiplier used for mark depths in Timer1.
         If UpdateData = True Then
             'check for legal mark spacing
             If Val(GetInput.NewValue.Text) >= 100 Then
@@ -1047,7 +1046,7 @@ Public Class MenuForm
                 If DepthUnits = "M" Then
                     CorrectingSpacing = True
                     DisableMark = "25"
-                    WritePort = "XT"
+                    WritePort = "XF"
                     OScope.LampGroupBox.Visible = False
                     OScope.LampGroupBox2.Visible = False
                 Else
@@ -1055,7 +1054,7 @@ Public Class MenuForm
                    "                                                           ERROR!")
                 End If
             End If
-            'write a "XC", "XL", "XT" to comm port
+            'write a "XC", "XL", "XF" to comm port
 
             If CorrectingSpacing = True Then
                 ' When TimeDrive is already True, DisableMark has changed but the X command is not

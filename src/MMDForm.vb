@@ -50,7 +50,7 @@ Public Class MMDForm
             Else
 
                 DisableMark = "25"
-                WritePort = ("XT")
+                WritePort = ("XF")
 
             End If
 

@@ -28,6 +28,18 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub MarkSpacingSends25MeterSpacingInMeters()
+        Using Unit As New StandIn(Units:="F"), User = New Hoistman("25").When(MainMenu, Hoistman.Pressing(MainMenu.MarkSpacingButton, MainMenu.ExitButton))
+            Unit.Connect()
+            DepthUnits = "M"
+            MainMenu.ShowDialog()
+            DepthUnits = "F"
+            Unit.WaitFor("COM1 XF")
+            Assert.Equal("25", DisableMark)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SetDepthSendsTheDepthAndTheDisplayFollowsTheUnit()
         Using Unit As New StandIn(), User = New Hoistman("1234.5").When(DepthMenu, Hoistman.Pressing(DepthMenu.SetDepthButton, DepthMenu.ExitButton))
             Unit.Connect()
