@@ -232,15 +232,15 @@ Public Class MenuForm
 
         ' All three timers and the gain slider share oCP and mCP. These flags keep one exchange
         ' from starting while another is between its write and its read. That can happen because a
-        ' MsgBox opened in a handler pumps messages and lets other ticks run. A skipped tick is
-        ' not retried; the next poll happens on the next interval.
-        If InTimer2Tick = True Or InAxSlider1 = True Or InTimer3Tick = True Then
+        ' MsgBox opened in a handler pumps messages and lets other ticks run, this timer's own
+        ' included. A skipped tick is not retried; the next poll happens on the next interval.
+        If InTimer1Tick = True Or InTimer2Tick = True Or InAxSlider1 = True Or InTimer3Tick = True Then
         Else
 
 
             ' Set before any port I/O and cleared only at the end of this block. An exception
-            ' escaping in between leaves it set, and Timer2, Timer3 and the gain slider then skip
-            ' every tick.
+            ' escaping in between leaves it set, and this timer, Timer2, Timer3 and the gain slider
+            ' then skip every tick.
             InTimer1Tick = True
 
 
@@ -518,8 +518,9 @@ Public Class MenuForm
                 'check for encoderenabled
                 If Encoder1Enabled = True Then
                     ' The sign is applied after logging, so only the display gets the signed
-                    ' depth, e.g. "  123.4" becomes "-123.4".
-                    If Sign = "-" Then
+                    ' depth, e.g. "  123.4" becomes "-123.4". Only a depth just read is signed: after
+                    ' a poll with no full reply DEPTH already holds its sign.
+                    If Sign = "-" And rc = 28 Then
                         DEPTH = Str(Val(DEPTH) * -1I)
                     End If
                 End If

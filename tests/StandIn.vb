@@ -44,6 +44,11 @@ Public Class StandIn
         Com2PortOpen = True
     End Sub
 
+    ''' <summary>Stops the unit answering, as a unit that hangs does; its connections stay open.</summary>
+    Public Sub Hang()
+        Process.Start("kill", "-STOP " & Unit.Id).WaitForExit()
+    End Sub
+
     ''' <summary>The commands received so far, polls left out.</summary>
     Public Function Commands() As String()
         SyncLock Received

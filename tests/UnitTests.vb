@@ -125,6 +125,20 @@ Public Class UnitTests
     End Sub
 
     <Fact>
+    Public Sub ADepthAboveTheSurfaceKeepsItsSignWhileTheUnitDoesNotAnswer()
+        Using Unit As New StandIn(-600)
+            Unit.Connect()
+            Encoder1Enabled = True
+            StandIn.WaitUntil(Function() Val(OScope.DepthTextBox.Text) < -1)
+            Unit.Hang()
+            Dim Shown = OScope.DepthTextBox.Text
+            StandIn.WaitUntil(Function() OScope.DepthTextBox.Text <> Shown, 2)
+            Assert.Equal(Shown, OScope.DepthTextBox.Text)
+            Assert.True(Val(Shown) < -1)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub APollShowsDepthSpeedAndTensionAndTurnsTheBarRedAtTheTensionAlarm()
         Using Unit As New StandIn(120, 2500), User As New Hoistman()
             Unit.Connect()
