@@ -42,7 +42,7 @@ Public Class DblMarkEnableForm
         If Response = True Then         'Halt TimeDrive Process
             Response = False
             ' If TimeDrive is already held, nothing is sent, though the flag and text have already
-            ' changed.
+            ' changed. A failed write changes them back, since the unit never got the command.
             If TimeDrive = False Then     'Toggle TimeDrive On
                 TimeDrive = True
                 oCP.ClearBothBuffers()
@@ -53,6 +53,9 @@ Public Class DblMarkEnableForm
                     oCP.WriteToPort(outbyte)
                 Catch myerror As Exception
                     System.Windows.Forms.MessageBox.Show("Unable To Send Major Mark Dis/Enable Command To Comm Port!")
+                    MajorMarkEnable = Not MajorMarkEnable
+                    MajorMarkEnableTextBox.Text = If(MajorMarkEnable, "Enabled", "Disabled")
+                    OScope.MajorMarkDisabledLabel.Visible = Not MajorMarkEnable
                 End Try
                 TimeDrive = False
             End If

@@ -39,9 +39,11 @@ Public Class DepthCorrForm
                     oCP.WriteToPort(outbyte)
                 Catch myerror As Exception
                     System.Windows.Forms.MessageBox.Show("Unable To Send m To Comm Port!")
+                    TimeDrive = False
+                    Exit Sub
                 End Try
-                ' The catch swallows a failed write, so TimeDrive is always released and the flag
-                ' below still toggles.
+                ' A failed write releases TimeDrive and leaves the flag as it is, since the unit
+                ' never got the toggle.
                 TimeDrive = False
             End If
             ' The flag is set before Text because the TextChanged handler colours the box from the
@@ -72,6 +74,8 @@ Public Class DepthCorrForm
                     oCP.WriteToPort(outbyte)
                 Catch myerror As Exception
                     System.Windows.Forms.MessageBox.Show("Unable To Send k To Comm Port!")
+                    TimeDrive = False
+                    Exit Sub
                 End Try
                 TimeDrive = False
             End If
@@ -115,6 +119,8 @@ Public Class DepthCorrForm
                     oCP.WriteToPort(outbyte)
                 Catch myerror As Exception
                     System.Windows.Forms.MessageBox.Show("Unable To Send e To Comm Port!")
+                    TimeDrive = False
+                    Exit Sub
                 End Try
                 TimeDrive = False
             End If

@@ -73,9 +73,12 @@ Public Class EncoderStatusForm
                 Try
                     oCP.WriteToPort(WriteBuffer)
                 Catch ex As Exception
-                    ' The failure is only shown to the operator. TimeDrive is still reset below,
-                    ' so later commands are not blocked.
+                    ' The unit never got the command, so the flag, text box and depth label go
+                    ' back. TimeDrive is still reset below, so later commands are not blocked.
                     MessageBox.Show("Unable To Send Encoder Command To Comm Port!")
+                    Encoder1Enabled = Not Encoder1Enabled
+                    Encoder1TextBox.Text = If(Encoder1Enabled, "Enabled", "Disabled")
+                    OScope.DepthLabel.Text = If(Encoder1Enabled, "ENCODER", "MARK") & " DEPTH (" & If(DepthUnits = "M", "meters", "feet") & ")"
                 End Try
                 TimeDrive = False
             End If

@@ -37,7 +37,8 @@ Public Class RelaySettingForm
         ' Cleared before sending so a later click cannot reuse this answer.
         If Response Then
             Response = False
-            ' TimeDrive is cleared even after a failed write, so later commands are not blocked.
+            ' TimeDrive is cleared even after a failed write, so later commands are not blocked. A
+            ' failed write puts the setting back, since the unit never got the command.
             If TimeDrive = False Then
                 TimeDrive = True
                 oCP.ClearBothBuffers()
@@ -49,6 +50,8 @@ Public Class RelaySettingForm
                     oCP.WriteToPort(Byt)
                 Catch ex As Exception
                     MessageBox.Show("Unable To Send Close Relay On Marks Command To Comm Port!")
+                    CloseRelayOnMajorMarks = Not CloseRelayOnMajorMarks
+                    CloseRelayOnTextBox.Text = If(CloseRelayOnMajorMarks, "Major Marks Only", "All Marks")
                 End Try
                 TimeDrive = False
             End If

@@ -151,12 +151,19 @@ Public Class SetupTests
     End Sub
 
     <Fact>
-    Public Sub RelaySettingClosesTheRelayOnAllMarks()
-        Using Unit As New StandIn(), User = New Hoistman("yes").When(SetupMenu, Hoistman.Pressing(SetupMenu.RelaySettingButton, SetupMenu.ExitButton)).When(RelaySetting, Hoistman.Pressing(RelaySetting.RelaySettingButton, RelaySetting.ExitButton))
+    Public Sub RelaySettingClosesTheRelayOnAllMarksAndStaysWhenTheUnitCannotBeReached()
+        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(SetupMenu, Hoistman.Pressing(SetupMenu.RelaySettingButton, SetupMenu.ExitButton, SetupMenu.RelaySettingButton, SetupMenu.ExitButton)).When(RelaySetting, Hoistman.Pressing(RelaySetting.RelaySettingButton, RelaySetting.ExitButton, RelaySetting.RelaySettingButton, RelaySetting.ExitButton))
             Unit.Connect()
             CloseRelayOnMajorMarks = True
             SetupMenu.ShowDialog()
             Unit.WaitFor("COM1 i")
+            Assert.Equal("All Marks", RelaySetting.CloseRelayOnTextBox.Text)
+            ' Unplugged: the port is gone, so the command cannot be written.
+            oCP.Close()
+            CommMenu.CommPortOpen = False
+            SetupMenu.ShowDialog()
+            Assert.Equal({"Unable To Send Close Relay On Marks Command To Comm Port!"}, User.Messages)
+            Assert.False(CloseRelayOnMajorMarks)
             Assert.Equal("All Marks", RelaySetting.CloseRelayOnTextBox.Text)
         End Using
     End Sub
