@@ -47,8 +47,14 @@ Public Class Tension2StatusForm
                         Com2PortOpen = True
 
                     Catch
+                        ' Without the port no tension 2 data can come, so the enable is undone.
                         MessageBox.Show("Error Opening Comm Port 2")
-
+                        Tension2Enabled = False
+                        Tension2TextBox.Text = "Disabled"
+                        OScope.TensionLabel2.Text = "Tension 2 Disabled"
+                        OScope.TensionLabel2.ForeColor = Color.Red
+                        OScope.AxSlider2.Visible = False
+                        OScope.TensionBox2.Visible = False
                     End Try
                 Else
                     ' Without the port, undo the enable. Clearing Com2PortOpen also skips the

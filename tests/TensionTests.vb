@@ -101,6 +101,21 @@ Public Class TensionTests
     End Sub
 
     <Fact>
+    Public Sub Tension2StatusStaysDisabledWhenCom2CannotBeOpened()
+        Using User = New Hoistman("yes").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension2StatusButton, TensionSettings.ExitButton)).When(Tension2Status, Hoistman.Pressing(Tension2Status.Tension2Button, Tension2Status.ExitButton))
+            Tension2Enabled = False
+            ' The port was found at start-up, but nothing answers there now.
+            mComs(1) = True
+            TensionSettings.ShowDialog()
+            mComs(1) = False
+            Assert.Equal({"Error Opening Comm Port 2"}, User.Messages)
+            Assert.False(Tension2Enabled)
+            Assert.Equal("Tension 2 Disabled", OScope.TensionLabel2.Text)
+            Assert.False(OScope.AxSlider2.Visible)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Tension1FullscaleSendsThePounds()
         Using Unit As New StandIn(), User = New Hoistman("15000").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension1FullscaleButton, TensionSettings.ExitButton))
             Unit.Connect()
