@@ -43,6 +43,8 @@ Public Class CommForm
         TextBox2.Enabled = True
         TextBox2.Clear()
         SendButton.Enabled = True
+        ' Disconnecting stops the read timer, so each connect starts it again.
+        tmrRead.Enabled = True
         CommPortOpen = True
         sbr.Panels(2).Text = "CONNECTED"
         sbr.Panels(0).Text = "COM" & Str(intCommPort)
@@ -277,6 +279,7 @@ Public Class CommForm
 
         ' Set even when the dialog was cancelled, so later connects use the stored values.
         ParmsSet = True
+        ParmsForm.Dispose()
         ParmsForm = Nothing
 
     End Sub
