@@ -115,20 +115,21 @@ Public Class DisplayGauge
         TriggerPen = New Pen(Color.White, 1)
         SignalPen = New Pen(Color.Yellow, 1)
 
+        ' Arrays not set yet are drawn as zeros. They get one slot more than ArrayCount, so index 0
+        ' is there even before a count is set.
         If GaugeValue Is Nothing Then
-            ReDim GaugeValue(0 To ArrayCountInt - 1)
+            ReDim GaugeValue(0 To ArrayCountInt)
         End If
         If TriggerValue Is Nothing Then
-            ReDim TriggerValue(0 To ArrayCountInt - 1)
+            ReDim TriggerValue(0 To ArrayCountInt)
         End If
-        Tminusone = TriggerValue(0) + BitMaxValue
+        Tminusone = -(TriggerValue(0) - BitMaxValue)
         Tminusone = Tminusone * YFactor
-        SignalMinusOne = GaugeValue(0) + BitMaxValue
+        SignalMinusOne = -(GaugeValue(0) - BitMaxValue)
         SignalMinusOne = SignalMinusOne * YFactor
-        ' Reads indexes ArrayCountInt through ArrayCountInt+512, which is 513 samples. Both arrays
-        ' must therefore hold at least ArrayCountInt+513 elements. Each sample moves one pixel
-        ' right, starting at x=19.
-        For XIndex = ArrayCountInt To ArrayCountInt + 512 Step 1
+        ' Reads the ArrayCount samples from index 0, so both arrays must hold at least ArrayCount
+        ' elements. Each sample moves one pixel right, starting at x=19.
+        For XIndex = 0 To ArrayCountInt - 1 Step 1
             ' Inverts the value so larger values are drawn higher, and BitMaxValue lands at y=0.
             ' For example, BitMaxValue 2048, a value of 1024 and a YFactor of 0.1 give y=102.
             Trigger1 = -(TriggerValue(XIndex) - BitMaxValue)
@@ -141,5 +142,7 @@ Public Class DisplayGauge
             SignalMinusOne = Signal1
             XView += 1
         Next
+        TriggerPen.Dispose()
+        SignalPen.Dispose()
     End Sub
 End Class

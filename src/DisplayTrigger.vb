@@ -101,7 +101,6 @@ Public Class DisplayTrigger
         YDraw += BitMaxValue
 
         YDraw = CInt(YDraw * YStep)
-        TriggerValue = Height - TriggerValue
         ' x is always 0 here, so the line starts and ends at the same height.
         If x = 0 Then
             XDraw = YDraw
@@ -111,6 +110,10 @@ Public Class DisplayTrigger
         ' The offsets of 7 and 12 pull the marker left of and above the line end, at the right
         ' edge of the line.
         g.DrawString(text, drawFont2, drawBrush2, Width - 20 - 7, YDraw - 12, drawFormat2)
+        p.Dispose()
+        drawFont2.Dispose()
+        drawBrush2.Dispose()
+        drawFormat2.Dispose()
     End Sub
 
 End Class
