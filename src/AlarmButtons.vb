@@ -209,9 +209,9 @@ Partial Public Class AlarmButtons
         GetInput.PreviousValue.Text = DeltaTensionSD
         Dim MaxRange As Integer
         If TensionUnits = "K" Then
-            ' 907 kg × 2.2046226 ≈ 1999.6 lb, which rounds to 2000.
-            MaxRange = 907
-            GetInput.Note.Text = "Range: 0.1 - 907 AND > Alarm"
+            ' 2268 kg × 2.2046226 ≈ 5000.1 lb, which rounds to the 5000 lb imperial limit.
+            MaxRange = 2268
+            GetInput.Note.Text = "Range: 0.1 - 2268 AND > Alarm"
         Else
             MaxRange = 5000
             GetInput.Note.Text = "Range: 0.1 - 5000 AND > Alarm"

@@ -108,6 +108,8 @@ Public Class SetupButtonsForm
             Limit = 10
             GetInput.NewLabel.Text = "Wheel Range: .3 - 10.0 Ft"
         End If
+        ' The range is in the label, so the note from an earlier prompt is cleared.
+        GetInput.Note.Text = ""
         GetInput.ShowDialog()
         If (UpdateData) Then
             If (Val(GetInput.NewValue.Text) >= LowLimit And Val(GetInput.NewValue.Text) <= Limit) Then
