@@ -386,6 +386,7 @@ Partial Public Class AlarmButtons
                     oCP.WriteToPort(WriteBuffer)
                 Catch ex As Exception
                     MessageBox.Show("Unable To Send K To Comm Port!")
+                    SurfaceShutdown = Not SurfaceShutdown
                 End Try
                 TimeDrive = False
             End If

@@ -117,6 +117,7 @@ Public Class EncoderStatusForm
                         oCP.WriteToPort(WriteBuffer)
                     Catch ex As Exception
                         MessageBox.Show("Unable To Send Encoder Command To Comm Port!")
+                        Encoder2Enabled = Not Encoder2Enabled
                     End Try
                     TimeDrive = False
                 End If
@@ -160,6 +161,7 @@ Public Class EncoderStatusForm
                     oCP.WriteToPort(WriteBuffer)
                 Catch ex As Exception
                     MessageBox.Show("Unable To Send Corrected Out Command To Comm Port!")
+                    CorrectedOut = Not CorrectedOut
                 End Try
                 TimeDrive = False
             End If

@@ -56,7 +56,8 @@ Public Class Tension1StatusForm
         If Response = True Then
             Response = False
             ' If a write is already under way the command is dropped, not queued, while the
-            ' display stays changed.
+            ' display stays changed. A failed write changes it back, since the unit never got the
+            ' command.
             If TimeDrive = False Then
                 TimeDrive = True
                 oCP.ClearBothBuffers()
@@ -67,6 +68,12 @@ Public Class Tension1StatusForm
                     oCP.WriteToPort(writeportbb)
                 Catch ex As Exception
                     MessageBox.Show("Unable To Send Tension1 Command To Comm Port!")
+                    Tension1Enabled = Not Tension1Enabled
+                    Tension1TextBox.Text = If(Tension1Enabled, "Enabled", "Disabled")
+                    OScope.TensionLabel.Text = "Tension 1 " & Tension1TextBox.Text
+                    OScope.TensionLabel.ForeColor = If(Tension1Enabled, Color.Black, Color.Red)
+                    OScope.AxSlider.Visible = Tension1Enabled
+                    OScope.TensionBox.Visible = Tension1Enabled
                 End Try
                 TimeDrive = False
             End If

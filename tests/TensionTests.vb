@@ -54,12 +54,20 @@ Public Class TensionTests
     End Sub
 
     <Fact>
-    Public Sub Tension1StatusEnablesTension1AndTheMainWindowShowsItsBar()
-        Using Unit As New StandIn(), User = New Hoistman("yes").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension1StatusButton, TensionSettings.ExitButton)).When(Tension1Status, Hoistman.Pressing(Tension1Status.Tension1Button, Tension1Status.ExitButton))
+    Public Sub Tension1StatusEnablesTension1AndTheMainWindowShowsItsBarButNotWhenTheUnitCannotBeReached()
+        Using Unit As New StandIn(), User = New Hoistman("yes", "yes").When(TensionSettings, Hoistman.Pressing(TensionSettings.Tension1StatusButton, TensionSettings.ExitButton, TensionSettings.Tension1StatusButton, TensionSettings.ExitButton)).When(Tension1Status, Hoistman.Pressing(Tension1Status.Tension1Button, Tension1Status.ExitButton, Tension1Status.Tension1Button, Tension1Status.ExitButton))
             Unit.Connect()
             Tension1Enabled = False
             TensionSettings.ShowDialog()
             Unit.WaitFor("COM1 u")
+            Assert.Equal("Tension 1 Enabled", OScope.TensionLabel.Text)
+            Assert.True(OScope.AxSlider.Visible)
+            ' Unplugged: disabling cannot reach the unit, so tension 1 stays enabled.
+            oCP.Close()
+            CommMenu.CommPortOpen = False
+            TensionSettings.ShowDialog()
+            Assert.Equal({"Unable To Send Tension1 Command To Comm Port!"}, User.Messages)
+            Assert.True(Tension1Enabled)
             Assert.Equal("Tension 1 Enabled", OScope.TensionLabel.Text)
             Assert.True(OScope.AxSlider.Visible)
         End Using
