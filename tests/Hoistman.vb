@@ -73,6 +73,9 @@ Public Class Hoistman
         ElseIf Top.GetType().Name = "MessageBoxForm" Then
             Messages.Add(CStr(Top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Top)))
             Top.Close()
+            ' Mono finalizes every form when the tests end. A message box still owned then lays out
+            ' its owner, whose fonts may be finalized already, and the test run fails.
+            Top.Owner = Nothing
         ElseIf Steps.ContainsKey(Top) AndAlso Not Pending.Contains(Top) Then
             If Not Seen.Contains(Top) Then Seen.Add(Top)
             ' Posted, not run here: a dialog the step opens must not block this timer's ticks.

@@ -158,9 +158,7 @@ Public Class SetupTests
             SetupMenu.ShowDialog()
             Unit.WaitFor("COM1 i")
             Assert.Equal("All Marks", RelaySetting.CloseRelayOnTextBox.Text)
-            ' Unplugged: the port is gone, so the command cannot be written.
-            oCP.Close()
-            CommMenu.CommPortOpen = False
+            Unit.Unplug()
             SetupMenu.ShowDialog()
             Assert.Equal({"Unable To Send Close Relay On Marks Command To Comm Port!"}, User.Messages)
             Assert.False(CloseRelayOnMajorMarks)

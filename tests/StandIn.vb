@@ -44,6 +44,12 @@ Public Class StandIn
         Com2PortOpen = True
     End Sub
 
+    ''' <summary>Takes COM1 away, as unplugging the unit does: no command can be written to it.</summary>
+    Public Sub Unplug()
+        oCP.Close()
+        CommMenu.CommPortOpen = False
+    End Sub
+
     ''' <summary>Stops the unit answering, as a unit that hangs does; its connections stay open.</summary>
     Public Sub Hang()
         Process.Start("kill", "-STOP " & Unit.Id).WaitForExit()

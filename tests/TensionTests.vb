@@ -62,9 +62,7 @@ Public Class TensionTests
             Unit.WaitFor("COM1 u")
             Assert.Equal("Tension 1 Enabled", OScope.TensionLabel.Text)
             Assert.True(OScope.AxSlider.Visible)
-            ' Unplugged: disabling cannot reach the unit, so tension 1 stays enabled.
-            oCP.Close()
-            CommMenu.CommPortOpen = False
+            Unit.Unplug()
             TensionSettings.ShowDialog()
             Assert.Equal({"Unable To Send Tension1 Command To Comm Port!"}, User.Messages)
             Assert.True(Tension1Enabled)
