@@ -168,12 +168,12 @@ Public Class MMDForm
 
                 WritePort = "|"
                 Dim Encoding As New System.Text.ASCIIEncoding()
-                Dim Terminal As Byte() = Encoding.GetBytes(WritePort)
+                Dim WriteHoistmanCommand As Byte() = Encoding.GetBytes(WritePort)
 
                 Try
 
                     ' Send | to VP Port:
-                    oCP.WriteToPort(Terminal)
+                    oCP.WriteToPort(WriteHoistmanCommand)
 
                 Catch ex As Exception
 
@@ -336,12 +336,12 @@ Public Class MMDForm
 
                 WritePort = "O"
                 Dim Encoding As New System.Text.ASCIIEncoding()
-                Dim Terminal As Byte() = Encoding.GetBytes(WritePort)
+                Dim WriteHoistmanCommand As Byte() = Encoding.GetBytes(WritePort)
 
                 Try
 
                     ' Send O to VP Port:
-                    oCP.WriteToPort(Terminal)
+                    oCP.WriteToPort(WriteHoistmanCommand)
 
                 Catch ex As Exception
 
@@ -663,12 +663,12 @@ Public Class MMDForm
                         ' Send ^ To Line Printer Port:
                         WritePort = "^"
                         Dim Encoding As New System.Text.ASCIIEncoding()
-                        Dim Terminal As Byte() = Encoding.GetBytes(WritePort)
+                        Dim WriteHoistmanCommand As Byte() = Encoding.GetBytes(WritePort)
 
                         Try
 
                             ' Send ^ to Line Printer Port:
-                            oCP.WriteToPort(Terminal)
+                            oCP.WriteToPort(WriteHoistmanCommand)
 
                         Catch ex As Exception
 
@@ -710,12 +710,12 @@ Public Class MMDForm
                         ' Send & To Line Printer Port:
                         WritePort = "&"
                         Dim Encoding As New System.Text.ASCIIEncoding()
-                        Dim Terminal As Byte() = Encoding.GetBytes(WritePort)
+                        Dim WriteHoistmanCommand As Byte() = Encoding.GetBytes(WritePort)
 
                         Try
 
                             ' Send & to Line Printer Port:
-                            oCP.WriteToPort(Terminal)
+                            oCP.WriteToPort(WriteHoistmanCommand)
 
                         Catch ex As Exception
 

@@ -43,9 +43,9 @@ Public Class RelaySettingForm
                 TimeDrive = True
                 oCP.ClearBothBuffers()
                 Dim Byt As Byte()
-                Dim MyUE As New System.Text.ASCIIEncoding
+                Dim asciiEncoding As New System.Text.ASCIIEncoding
                 ' One ASCII byte: "i" means all marks, "h" major marks only.
-                Byt = MyUE.GetBytes(WritePort)
+                Byt = asciiEncoding.GetBytes(WritePort)
                 Try
                     oCP.WriteToPort(Byt)
                 Catch ex As Exception

@@ -61,11 +61,11 @@ Public Class Tension1StatusForm
             If TimeDrive = False Then
                 TimeDrive = True
                 oCP.ClearBothBuffers()
-                Dim ux As ASCIIEncoding = New ASCIIEncoding
+                Dim Ascii As ASCIIEncoding = New ASCIIEncoding
                 ' One byte with no carriage return, unlike the Q1 and Q2 commands.
-                Dim writeportbb As [Byte]() = ux.GetBytes(WritePort)
+                Dim WriteBuffer As [Byte]() = Ascii.GetBytes(WritePort)
                 Try
-                    oCP.WriteToPort(writeportbb)
+                    oCP.WriteToPort(WriteBuffer)
                 Catch ex As Exception
                     MessageBox.Show("Unable To Send Tension1 Command To Comm Port!")
                     Tension1Enabled = Not Tension1Enabled
@@ -111,11 +111,11 @@ Public Class Tension1StatusForm
                         TimeDrive = True
                         oCP.ClearBothBuffers()
                         WritePort = "Q1"
-                        Dim ux As ASCIIEncoding = New ASCIIEncoding
+                        Dim Ascii As ASCIIEncoding = New ASCIIEncoding
                         ' Chr(13) ends the command, e.g. "Q1" goes out as three bytes.
-                        Dim writeportbb As [Byte]() = ux.GetBytes(WritePort & Chr(13))
+                        Dim WriteBuffer As [Byte]() = Ascii.GetBytes(WritePort & Chr(13))
                         Try
-                            oCP.WriteToPort(writeportbb)
+                            oCP.WriteToPort(WriteBuffer)
                         Catch ex As Exception
                             MessageBox.Show("Unable To Send Q1 To Comm Port!")
                         End Try
@@ -145,10 +145,10 @@ Public Class Tension1StatusForm
                         TimeDrive = True
                         oCP.ClearBothBuffers()
                         WritePort = "Q2"
-                        Dim ux As ASCIIEncoding = New ASCIIEncoding
-                        Dim writeportbb As [Byte]() = ux.GetBytes(WritePort & Chr(13))
+                        Dim Ascii As ASCIIEncoding = New ASCIIEncoding
+                        Dim WriteBuffer As [Byte]() = Ascii.GetBytes(WritePort & Chr(13))
                         Try
-                            oCP.WriteToPort(writeportbb)
+                            oCP.WriteToPort(WriteBuffer)
                         Catch ex As Exception
                             MessageBox.Show("Unable To Send Q2 To Comm Port!")
                         End Try

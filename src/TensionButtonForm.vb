@@ -110,8 +110,8 @@ Partial Public Class TensionButtonForm
                     ' "L1.5" followed by CR.
                     WritePort = "L" & SheaveFactor.Trim
                     Dim TextBytes As Byte()
-                    Dim TextString As New System.Text.ASCIIEncoding()
-                    TextBytes = TextString.GetBytes(WritePort & Chr(13))
+                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
+                    TextBytes = asciiEncoding.GetBytes(WritePort & Chr(13))
                     Try
                         oCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -252,8 +252,8 @@ Partial Public Class TensionButtonForm
                     ' as "a1200" followed by CR.
                     WritePort = "a" & Fullscale.Trim 'hoistmenu.tensionmenu.tensionfullscale
                     Dim TextBytes As Byte()
-                    Dim TextString As New System.Text.ASCIIEncoding()
-                    TextBytes = TextString.GetBytes(WritePort & Chr(13))
+                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
+                    TextBytes = asciiEncoding.GetBytes(WritePort & Chr(13))
                     Try
                         oCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -307,8 +307,8 @@ Partial Public Class TensionButtonForm
                     mCP.ClearBothBuffers()
                     WritePort = Port & "f" 'hoistmenu.tensionmenu.tensionfullscale
                     Dim TextBytes As Byte()
-                    Dim TextString As New System.Text.ASCIIEncoding()
-                    TextBytes = TextString.GetBytes(WritePort)
+                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
+                    TextBytes = asciiEncoding.GetBytes(WritePort)
                     Try
                         mCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -343,8 +343,8 @@ Partial Public Class TensionButtonForm
                     mCP.ClearBothBuffers()
                     WritePort = NewMaxValue & "s" 'hoistmenu.tensionmenu.senseticity
                     Dim TextBytes As Byte()
-                    Dim TextString As New System.Text.ASCIIEncoding()
-                    TextBytes = TextString.GetBytes(WritePort)
+                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
+                    TextBytes = asciiEncoding.GetBytes(WritePort)
                     Try
                         mCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -374,8 +374,8 @@ Partial Public Class TensionButtonForm
                     ' followed by CR.
                     WritePort = "=" & VoltsFullscale.Trim 'hoistmenu.tensionmenu.tensionfullscale
                     Dim TextBytes As Byte()
-                    Dim TextString As New System.Text.ASCIIEncoding()
-                    TextBytes = TextString.GetBytes(WritePort & Chr(13))
+                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
+                    TextBytes = asciiEncoding.GetBytes(WritePort & Chr(13))
                     Try
                         oCP.WriteToPort(TextBytes)
                     Catch exp As Exception
