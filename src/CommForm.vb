@@ -51,7 +51,7 @@ Public Class CommForm
         sbr.Panels(1).Text = Str(intBaud) & " - " & SelParity & " - " & Str(intData) & " - " & Str(intStop)
     End Sub
 
-    Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Sub CommForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Probing opens and closes oCP itself, so it is skipped while a connection is live.
         If Not CommPortOpen Then
@@ -111,7 +111,7 @@ Public Class CommForm
 
     End Sub
 
-    Private Sub Form1_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub CommForm_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
     End Sub
 
     Private Sub CommExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommExit.Click
@@ -175,7 +175,7 @@ Public Class CommForm
 
     End Sub
 
-    Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimeDriveButton.Click
+    Sub TimeDriveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimeDriveButton.Click
 
         ' Without an open port this branch is skipped and the speed prompt runs instead.
         If TimeDrive And CommPortOpen Then

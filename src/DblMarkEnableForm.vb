@@ -67,9 +67,9 @@ Public Class DblMarkEnableForm
     End Sub
 
     ''' <summary>
-    ''' This handles MajorMarkEnableTextBox despite its name, and colours it from MajorMarkEnable.
+    ''' Colours MajorMarkEnableTextBox from MajorMarkEnable.
     ''' </summary>
-    Private Sub DblMarkEnableTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MajorMarkEnableTextBox.TextChanged
+    Private Sub MajorMarkEnableTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MajorMarkEnableTextBox.TextChanged
         If MajorMarkEnable = True Then
             MajorMarkEnableTextBox.BackColor = Color.Beige
             MajorMarkEnableTextBox.ForeColor = Color.Green

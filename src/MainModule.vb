@@ -126,7 +126,7 @@ Module MainModule
 
         '   Attempt to OPEN CommPort
 
-        CommMenu.Form1_Load(Nothing, Nothing)
+        CommMenu.CommForm_Load(Nothing, Nothing)
         Try
             ' Any exception from the connect step is caught here, and start-up goes on without the
             ' port. GetParametersCaller then reads nothing if CommPortOpen is false.
@@ -740,7 +740,7 @@ Module MainModule
 
         End If     'End of Com2PortOpen = True
 
-        CommMenu.Button1_Click(Nothing, Nothing)
+        CommMenu.TimeDriveButton_Click(Nothing, Nothing)
 
         ' Application.Run blocks until OScope closes, so closing OScope ends the program.
         ' Everything above must be set up before this call.

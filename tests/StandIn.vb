@@ -34,7 +34,7 @@ Public Class StandIn
     End Function
 
     Public Sub Connect()
-        CommMenu.Form1_Load(Nothing, Nothing)
+        CommMenu.CommForm_Load(Nothing, Nothing)
         CommMenu.CommConnect_Click(Nothing, Nothing)
         TimeDrive = False
     End Sub
