@@ -62,7 +62,7 @@ Module MainModule
         Dim EmptySpace As String = " ", Result As String, FullName As String
         Dim enc As New System.Text.ASCIIEncoding()
 
-        Dim retFD, DecAdjustment, BytesToRead As Integer
+        Dim retFD, DecAdjustment, FSNum As Integer
 
         Dim WriteVar As String, DstringRead As String, MarkCCLstringRead As String
         Dim WriteBuffer() As Byte
@@ -625,8 +625,8 @@ Module MainModule
                 Fullscale2 = Result
                 ' The round trip through CInt leaves a plain whole number: "2948.00" becomes
                 ' "2948". A non-numeric field throws and is caught like any other read error.
-                BytesToRead = CInt(Fullscale2)
-                Fullscale2 = Str(BytesToRead).Trim
+                FSNum = CInt(Fullscale2)
+                Fullscale2 = Str(FSNum).Trim
                 Input(DATFileHandle, Result)                                            'Tension 2 Sensitivity
                 Sensitivity2 = Result.Trim
             Catch
@@ -666,15 +666,15 @@ Module MainModule
         If Com2PortOpen = True Then
             ' The fullscale is sent zero-padded to five digits, followed by "f": 6500 is sent as
             ' "06500f". Values of 10000 and above go unpadded, and 100000 or more send six digits.
-            BytesToRead = CInt(Fullscale2)
-            Fullscale2 = Str(BytesToRead).Trim               'Convert fullscale to string
-            If BytesToRead < 10 Then
+            FSNum = CInt(Fullscale2)
+            Fullscale2 = Str(FSNum).Trim               'Convert fullscale to string
+            If FSNum < 10 Then
                 WriteVar = "0000" & Fullscale2
-            ElseIf BytesToRead < 100 Then
+            ElseIf FSNum < 100 Then
                 WriteVar = "000" & Fullscale2
-            ElseIf BytesToRead < 1000 Then
+            ElseIf FSNum < 1000 Then
                 WriteVar = "00" & Fullscale2
-            ElseIf BytesToRead < 10000 Then
+            ElseIf FSNum < 10000 Then
                 WriteVar = "0" & Fullscale2
             Else
                 WriteVar = Fullscale2

@@ -3,7 +3,7 @@ Public Class Tension2StatusForm
     Private Sub Tension2Button_Click(ByVal sender As Object, _
     ByVal e As System.EventArgs) Handles Tension2Button.Click
 
-        Dim Zeros As Integer
+        Dim rc As Integer
         Dim FSNum As Integer
         Dim StrZeros As String
         Dim FSTest As String
@@ -76,7 +76,7 @@ Public Class Tension2StatusForm
                     ' left. For example, 250 becomes "00250f". Values of 10000 or more are sent
                     ' without padding. Str puts a leading space before non-negative numbers, and
                     ' Trim removes it.
-                    FSNum = FullScale2
+                    FSNum = Fullscale2
                     Fullscale2 = Str(FSNum).Trim
                     If FSNum < 10 Then
                         StrZeros = "0000" & Fullscale2
@@ -111,10 +111,10 @@ Public Class Tension2StatusForm
                     ' "F" asks the sensor for its stored full scale.
                     mCP.WriteStringToPort("F")
 
-                    Zeros = mCP.Read(5)
+                    rc = mCP.Read(5)
                     ' The comparison runs only if all five bytes arrive. A shorter reply gives no
                     ' warning.
-                    If Zeros = 5 Then 'the 5 bytes that I am looking for
+                    If rc = 5 Then 'the 5 bytes that I am looking for
                         FSTest = mCP.InputStreamString
                         mCP.ClearBothBuffers()
                         StrZeros = Mid(FSTest, 1, 5)

@@ -269,7 +269,7 @@ Partial Public Class TensionButtonForm
 
     End Sub
     Private Sub Tension2FullscaleButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Tension2FullscaleButton.Click
-        Dim Port As String
+        Dim StrZeros As String
 
 
         GetInput.PreviousValue.Text = Fullscale2
@@ -283,21 +283,21 @@ Partial Public Class TensionButtonForm
                 Fullscale2 = GetInput.NewValue.Text
                 ' CInt rounds a fractional entry, and Str puts a leading space before a positive
                 ' number, hence the Trim. For example, an entry of 12.6 is stored as "13".
-                Dim TemporaryNumber As Integer = CInt(Fullscale2)
-                Fullscale2 = Str(TemporaryNumber).Trim
+                Dim FSNum As Integer = CInt(Fullscale2)
+                Fullscale2 = Str(FSNum).Trim
                 ' Channel 2 takes the value zero-padded to five digits, followed by the command
                 ' letter and no carriage return. For example, 42 is sent as "00042f". The 1-50000
                 ' range check keeps every accepted value at five digits or fewer.
-                If TemporaryNumber < 10 Then
-                    Port = "0000" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
-                ElseIf TemporaryNumber < 100 Then
-                    Port = "000" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
-                ElseIf TemporaryNumber < 1000 Then
-                    Port = "00" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
-                ElseIf TemporaryNumber < 10000 Then
-                    Port = "0" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                If FSNum < 10 Then
+                    StrZeros = "0000" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                ElseIf FSNum < 100 Then
+                    StrZeros = "000" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                ElseIf FSNum < 1000 Then
+                    StrZeros = "00" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                ElseIf FSNum < 10000 Then
+                    StrZeros = "0" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
                 Else
-                    Port = Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                    StrZeros = Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
                 End If
 
                 ' Channel 2 settings go through mCP and depend on Com2PortOpen. Channel 1 settings
@@ -305,7 +305,7 @@ Partial Public Class TensionButtonForm
                 If Com2PortOpen Then 'hoistmenu.tensionmenu.tensionfullscale
                     TimeDrive = True
                     mCP.ClearBothBuffers()
-                    WritePort = Port & "f" 'hoistmenu.tensionmenu.tensionfullscale
+                    WritePort = StrZeros & "f" 'hoistmenu.tensionmenu.tensionfullscale
                     Dim TextBytes As Byte()
                     Dim asciiEncoding As New System.Text.ASCIIEncoding()
                     TextBytes = asciiEncoding.GetBytes(WritePort)
@@ -323,8 +323,8 @@ Partial Public Class TensionButtonForm
 
     End Sub
     Private Sub Tension2SensitivityButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Tension2SensitivityButton.Click
-        Dim NewMaxValue As String
-        Dim Counter, Counter2 As Integer
+        Dim StrSensitivity As String
+        Dim DecAdjustment As Integer
         GetInput.PreviousValue.Text = Sensitivity2
         GetInput.NewLabel.Text = "Set Sensitivity in mv/v (1-5)"
         GetInput.ShowDialog()
@@ -334,14 +334,13 @@ Partial Public Class TensionButtonForm
                 Sensitivity2 = GetInput.NewValue.Text
                 ' The sensitivity in mV/V is sent as a whole number of thousandths. For example,
                 ' 2.5 becomes 2500 and is sent as "2500s".
-                Counter2 = CInt(Val(Sensitivity2) * 1000)
-                Counter = Counter2
-                NewMaxValue = Str(Counter)
-                NewMaxValue = NewMaxValue.Trim
+                DecAdjustment = CInt(Val(Sensitivity2) * 1000)
+                StrSensitivity = Str(DecAdjustment)
+                StrSensitivity = StrSensitivity.Trim
                 If Com2PortOpen Then 'hoistmenu.tensionmenu.senseticity
                     TimeDrive = True
                     mCP.ClearBothBuffers()
-                    WritePort = NewMaxValue & "s" 'hoistmenu.tensionmenu.senseticity
+                    WritePort = StrSensitivity & "s" 'hoistmenu.tensionmenu.senseticity
                     Dim TextBytes As Byte()
                     Dim asciiEncoding As New System.Text.ASCIIEncoding()
                     TextBytes = asciiEncoding.GetBytes(WritePort)
