@@ -73,9 +73,9 @@ Public Class DisplayTrigger
         ' Calls the base class Paint() method.
         MyBase.OnPaint(e)
         Dim g As Graphics = e.Graphics
-        Dim iScaleFactor As Single = CSng(Height / XMoveStep)
+        Dim iScaleFactor As Single = Height / XMoveStep
         Dim YDraw As Integer = 0
-        Dim RightStart As Integer = Width - (20)
+        Dim RightStart As Integer = Width - 20
         Dim XDraw As Integer = BitMaxValue
         Dim YRange, YStep As Single
         YRange = Max - Min
@@ -105,11 +105,11 @@ Public Class DisplayTrigger
         If x = 0 Then
             XDraw = YDraw
         End If
-        g.DrawLine(p, 0, XDraw, Width - 20, YDraw)
+        g.DrawLine(p, 0, XDraw, RightStart, YDraw)
         XDraw = YDraw
         ' The offsets of 7 and 12 pull the marker left of and above the line end, at the right
         ' edge of the line.
-        g.DrawString(text, drawFont2, drawBrush2, Width - 20 - 7, YDraw - 12, drawFormat2)
+        g.DrawString(text, drawFont2, drawBrush2, RightStart - 7, YDraw - 12, drawFormat2)
         p.Dispose()
         drawFont2.Dispose()
         drawBrush2.Dispose()

@@ -267,8 +267,7 @@ Public Class MenuForm
                         ' (Str adds a leading space for positive numbers). Val stops at the first
                         ' non-numeric character, so a garbled field becomes 0.
                         TENSION2 = Mid$(MarkCCLstringRead, 1, 6)
-                        Dim TempTen2 As Double = Val(TENSION2)
-                        TENSION2 = Str(TempTen2)
+                        TENSION2 = Str(Val(TENSION2))
                     End If
                 End If
 
@@ -521,7 +520,7 @@ Public Class MenuForm
                     ' depth, e.g. "  123.4" becomes "-123.4". Only a depth just read is signed: after
                     ' a poll with no full reply DEPTH already holds its sign.
                     If Sign = "-" And rc = 28 Then
-                        DEPTH = Str(Val(DEPTH) * -1I)
+                        DEPTH = Str(Val(DEPTH) * -1)
                     End If
                 End If
                 ' The depth box is updated only with the encoder enabled; otherwise it keeps its

@@ -1080,7 +1080,7 @@ Module MainModule
     ''' </summary>
     Function GetParameters(ByVal Command As String, ByVal BytesToRead As Integer) As String
         Dim Timer As Long, WorkVar As String, DataString As String, StartString As String
-        Dim WriteBuf() As Byte, WriteVar As String
+        Dim WriteBuf() As Byte
         WorkVar = ""
         StartString = ""
         DataString = ""
@@ -1091,9 +1091,8 @@ Module MainModule
             Timer = Timer + 1
         Loop Until Timer > 400000
         oCP.ClearBothBuffers()
-        WriteVar = Command
         Dim enc As New System.Text.ASCIIEncoding()
-        WriteBuf = enc.GetBytes(WriteVar & Chr(13))
+        WriteBuf = enc.GetBytes(Command & Chr(13))
         Try
             oCP.WriteToPort(WriteBuf)
         Catch ex As System.Exception

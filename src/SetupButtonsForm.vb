@@ -489,11 +489,11 @@ Public Class SetupButtonsForm
                 Dim SimSpeedCopy As String
                 If (DepthUnits = "M") Then
                     ' Speeds are sent in feet per minute. 304 M/Min goes out as 997.3753296, close
-                    ' to the 1000 Ft/Min limit in English mode. The feet branch multiplies by 1
-                    ' only to turn the text into a number string through Str.
+                    ' to the 1000 Ft/Min limit in English mode. The feet branch only turns the
+                    ' text into a number string through Str.
                     SimSpeedCopy = Str(Val(SimSpeed) * 3.2808399)
                 Else
-                    SimSpeedCopy = Str(Val(SimSpeed) * 1)
+                    SimSpeedCopy = Str(Val(SimSpeed))
                 End If
                 If (Not TimeDrive) Then
                     TimeDrive = True
