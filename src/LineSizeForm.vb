@@ -50,7 +50,6 @@ Public Class LineSizeForm
                     ' starts on an empty line.
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -125,7 +124,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -187,7 +185,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -249,7 +246,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -311,7 +307,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -373,7 +368,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -435,7 +429,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -498,7 +491,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
@@ -571,7 +563,6 @@ Public Class LineSizeForm
                     End Try
                     Try
                         Do
-                            Continue Do
                         Loop While (oCP.Read(1) <> -1)
                     Catch ex As Exception
                     End Try
