@@ -22,8 +22,8 @@ Public Class DriveSpaceForm
         If retValue > 0 Then
             ' Multiplied as Double so the product cannot overflow Integer: 8 x 512 x 1,000,000
             ' clusters gives 4,096,000,000 bytes.
-            DiskSize = CDbl(Sectors) * CDbl(Bytes) * CDbl(totalClusters)
-            FreeSpace = CDbl(Sectors) * CDbl(Bytes) * CDbl(freeClusters)
+            DiskSize = CDbl(Sectors) * Bytes * totalClusters
+            FreeSpace = CDbl(Sectors) * Bytes * freeClusters
             ' Dividing by 1024 twice gives megabytes, matching the labels: 4,096,000,000 bytes
             ' becomes 3906.25.
             DiskSize = DiskSize / 1024 / 1024

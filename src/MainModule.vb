@@ -88,8 +88,8 @@ Module MainModule
 
             ' The first factor is a Double, so the product cannot overflow Integer. Example: 8
             ' sectors × 512 bytes × 25600 free clusters = 104857600 bytes = 100 MB.
-            DiskSize = CDbl(Sectors) * CDbl(Bytes) * totalClusters
-            FreeSpace = CDbl(Sectors) * CDbl(Bytes) * freeClusters
+            DiskSize = CDbl(Sectors) * Bytes * totalClusters
+            FreeSpace = CDbl(Sectors) * Bytes * freeClusters
 
             DiskSize = DiskSize / 1024 / 1024
             FreeSpace = FreeSpace / 1024 / 1024
