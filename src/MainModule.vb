@@ -467,7 +467,7 @@ Module MainModule
                 ' empty field, gives the 20000 lb scale. In kg the bar maximum is about half the
                 ' lb figure; for example, 20000 lb gives Max 10000.
                 If Result = "2000" Then                                      'Set Bar Scale 0 - 2000 lbs
-                    SetTensionScale.BarScale0_15000.Checked = True
+                    SetTensionScale.BarScale0_2000.Checked = True
                     If TensionUnits = "P" Then
                         OScope.AxSlider.TicMaxNumber = 2
                         OScope.AxSlider.TicLineNum = 10
@@ -521,7 +521,7 @@ Module MainModule
                 End If
                 Input(DATFileHandle, Result)                                        'Tension 2 Scale
                 If Result = "2000" Then                                             'Set Tension 2 Bar Scale 0 - 2000 lbs
-                    SetTensionScale2.BarScale0_15000.Checked = True
+                    SetTensionScale2.BarScale0_2000.Checked = True
                     If TensionUnits = "P" Then
                         OScope.AxSlider2.TicMaxNumber = 2
                         OScope.AxSlider2.TicLineNum = 10

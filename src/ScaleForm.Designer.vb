@@ -16,7 +16,7 @@ Partial Class ScaleForm
 
     Friend WithEvents BarMeterGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents BarScale0_20000 As System.Windows.Forms.RadioButton
-    Friend WithEvents BarScale0_15000 As System.Windows.Forms.RadioButton
+    Friend WithEvents BarScale0_2000 As System.Windows.Forms.RadioButton
     Friend WithEvents BarScale0_10000 As System.Windows.Forms.RadioButton
     Friend WithEvents BarScale0_5000 As System.Windows.Forms.RadioButton
     Friend WithEvents FeetMetersBox As System.Windows.Forms.TextBox
@@ -30,7 +30,7 @@ Partial Class ScaleForm
     Private Sub InitializeComponent()
         Me.BarMeterGroupBox = New System.Windows.Forms.GroupBox
         Me.BarScale0_20000 = New System.Windows.Forms.RadioButton
-        Me.BarScale0_15000 = New System.Windows.Forms.RadioButton
+        Me.BarScale0_2000 = New System.Windows.Forms.RadioButton
         Me.BarScale0_10000 = New System.Windows.Forms.RadioButton
         Me.BarScale0_5000 = New System.Windows.Forms.RadioButton
         Me.FeetMetersBox = New System.Windows.Forms.TextBox
@@ -42,7 +42,7 @@ Partial Class ScaleForm
         '
         Me.BarMeterGroupBox.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.BarMeterGroupBox.Controls.Add(Me.BarScale0_20000)
-        Me.BarMeterGroupBox.Controls.Add(Me.BarScale0_15000)
+        Me.BarMeterGroupBox.Controls.Add(Me.BarScale0_2000)
         Me.BarMeterGroupBox.Controls.Add(Me.BarScale0_10000)
         Me.BarMeterGroupBox.Controls.Add(Me.BarScale0_5000)
         Me.BarMeterGroupBox.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -63,15 +63,15 @@ Partial Class ScaleForm
         Me.BarScale0_20000.TabIndex = 3
         Me.BarScale0_20000.Text = "0 - 20000"
         '
-        'BarScale0_15000
+        'BarScale0_2000
         '
-        Me.BarScale0_15000.BackColor = System.Drawing.SystemColors.ActiveBorder
-        Me.BarScale0_15000.Font = New System.Drawing.Font("Arial Black", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BarScale0_15000.Location = New System.Drawing.Point(32, 32)
-        Me.BarScale0_15000.Name = "BarScale0_15000"
-        Me.BarScale0_15000.Size = New System.Drawing.Size(115, 60)
-        Me.BarScale0_15000.TabIndex = 2
-        Me.BarScale0_15000.Text = "0 - 2000"
+        Me.BarScale0_2000.BackColor = System.Drawing.SystemColors.ActiveBorder
+        Me.BarScale0_2000.Font = New System.Drawing.Font("Arial Black", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BarScale0_2000.Location = New System.Drawing.Point(32, 32)
+        Me.BarScale0_2000.Name = "BarScale0_2000"
+        Me.BarScale0_2000.Size = New System.Drawing.Size(115, 60)
+        Me.BarScale0_2000.TabIndex = 2
+        Me.BarScale0_2000.Text = "0 - 2000"
         '
         'BarScale0_10000
         '

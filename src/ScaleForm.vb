@@ -9,7 +9,7 @@ Public Class ScaleForm
 
     End Sub
 
-    Private Sub BarScale0_15000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarScale0_15000.CheckedChanged
+    Private Sub BarScale0_2000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarScale0_2000.CheckedChanged
 
     End Sub
 

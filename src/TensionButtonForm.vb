@@ -20,20 +20,19 @@ Partial Public Class TensionButtonForm
         CalibrateTension.ShowDialog()
     End Sub
     Private Sub TenScaleButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TenScaleButton.Click
-        ' One scale dialog serves both units. The radio buttons keep their names and only their
-        ' captions are relabelled, so each button's meaning comes from its caption and
-        ' TensionUnits, not from its name.
+        ' One scale dialog serves both units. The radio buttons are named after their pound
+        ' ranges; in kilograms only their captions are relabelled, to half of each range.
         If TensionUnits = "P" Then
             SetTensionScale.FeetMetersBox.Text = "POUNDS"
             SetTensionScale.BarScale0_5000.Text = "0-5000"
             SetTensionScale.BarScale0_10000.Text = "0-10000"
-            SetTensionScale.BarScale0_15000.Text = "0-2000"
+            SetTensionScale.BarScale0_2000.Text = "0-2000"
             SetTensionScale.BarScale0_20000.Text = "0-20000"
         Else
             SetTensionScale.FeetMetersBox.Text = "KILOGRAMS"
             SetTensionScale.BarScale0_5000.Text = "0-2500"
             SetTensionScale.BarScale0_10000.Text = "0-5000"
-            SetTensionScale.BarScale0_15000.Text = "0-1000"
+            SetTensionScale.BarScale0_2000.Text = "0-1000"
             SetTensionScale.BarScale0_20000.Text = "0-10000"
         End If
 
@@ -53,7 +52,7 @@ Partial Public Class TensionButtonForm
                 oScope.AxSlider.TicLineNum = 20
                 oScope.AxSlider.Max = 10000
                 oScope.AxSlider.TicEnd = 10000
-            ElseIf SetTensionScale.BarScale0_15000.Checked Then
+            ElseIf SetTensionScale.BarScale0_2000.Checked Then
                 oScope.AxSlider.TicMaxNumber = 2
                 oScope.AxSlider.TicLineNum = 10
                 oScope.AxSlider.Max = 2000
@@ -75,7 +74,7 @@ Partial Public Class TensionButtonForm
                 oScope.AxSlider.TicLineNum = 20
                 oScope.AxSlider.Max = 5000
                 oScope.AxSlider.TicEnd = 10000
-            ElseIf SetTensionScale.BarScale0_15000.Checked Then
+            ElseIf SetTensionScale.BarScale0_2000.Checked Then
                 oScope.AxSlider.TicMaxNumber = 1
                 oScope.AxSlider.TicLineNum = 10
                 oScope.AxSlider.Max = 1000
@@ -153,13 +152,13 @@ Partial Public Class TensionButtonForm
             SetTensionScale2.FeetMetersBox.Text = "POUNDS"
             SetTensionScale2.BarScale0_5000.Text = "0-5000"
             SetTensionScale2.BarScale0_10000.Text = "0-10000"
-            SetTensionScale2.BarScale0_15000.Text = "0-2000"
+            SetTensionScale2.BarScale0_2000.Text = "0-2000"
             SetTensionScale2.BarScale0_20000.Text = "0-20000"
         Else
             SetTensionScale2.FeetMetersBox.Text = "KILOGRAMS"
             SetTensionScale2.BarScale0_5000.Text = "0-2500"
             SetTensionScale2.BarScale0_10000.Text = "0-5000"
-            SetTensionScale2.BarScale0_15000.Text = "0-1000"
+            SetTensionScale2.BarScale0_2000.Text = "0-1000"
             SetTensionScale2.BarScale0_20000.Text = "0-10000"
         End If
 
@@ -177,7 +176,7 @@ Partial Public Class TensionButtonForm
                 oScope.AxSlider2.TicLineNum = 20
                 oScope.AxSlider2.Max = 10000
                 oScope.AxSlider2.TicEnd = 10000
-            ElseIf SetTensionScale2.BarScale0_15000.Checked Then
+            ElseIf SetTensionScale2.BarScale0_2000.Checked Then
                 oScope.AxSlider2.TicMaxNumber = 2
                 oScope.AxSlider2.TicLineNum = 10
                 oScope.AxSlider2.Max = 2000
@@ -199,7 +198,7 @@ Partial Public Class TensionButtonForm
                 oScope.AxSlider2.TicLineNum = 20
                 oScope.AxSlider2.Max = 5000
                 oScope.AxSlider2.TicEnd = 10000
-            ElseIf SetTensionScale2.BarScale0_15000.Checked Then
+            ElseIf SetTensionScale2.BarScale0_2000.Checked Then
                 oScope.AxSlider2.TicMaxNumber = 1
                 oScope.AxSlider2.TicLineNum = 10
                 oScope.AxSlider2.Max = 1000
