@@ -238,7 +238,7 @@ Public Class CommForm
                     bytParity = Rs232.DataParity.Parity_None
                     Parity_2 = "N"
                 Case Else
-                    bytParity = Rs232.DataParity.parity_Mark
+                    bytParity = Rs232.DataParity.Parity_Mark
                     Parity_2 = "M"
             End Select
 

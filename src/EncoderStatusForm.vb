@@ -26,7 +26,7 @@ Public Class EncoderStatusForm
 
     Private Sub Encoder1Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Encoder1Button.Click
         Dim WriteBuffer As Byte()
-        Dim asciiEncoding As New System.Text.ASCIIEncoding
+        Dim Ascii As New System.Text.ASCIIEncoding
 
         ' Response is read only after the dialog closes, and the flag changes only when it is
         ' True.
@@ -69,7 +69,7 @@ Public Class EncoderStatusForm
                 TimeDrive = True
                 oCP.ClearBothBuffers()
                 ' The ASCII encoding turns the one-character command into a single byte.
-                WriteBuffer = asciiEncoding.GetBytes(WritePort)
+                WriteBuffer = Ascii.GetBytes(WritePort)
                 Try
                     oCP.WriteToPort(WriteBuffer)
                 Catch ex As Exception
@@ -87,7 +87,7 @@ Public Class EncoderStatusForm
 
     Private Sub Encoder2Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim WriteBuffer As Byte()
-        Dim asciiEncoding As New System.Text.ASCIIEncoding
+        Dim Ascii As New System.Text.ASCIIEncoding
 
         ' Encoder 2 changes only while encoder 1 is enabled. Otherwise no dialog is shown and
         ' nothing is sent.
@@ -112,7 +112,7 @@ Public Class EncoderStatusForm
                 If TimeDrive = False Then
                     TimeDrive = True
                     oCP.ClearBothBuffers()
-                    WriteBuffer = asciiEncoding.GetBytes(WritePort)
+                    WriteBuffer = Ascii.GetBytes(WritePort)
                     Try
                         oCP.WriteToPort(WriteBuffer)
                     Catch ex As Exception
@@ -135,7 +135,7 @@ Public Class EncoderStatusForm
     ''' </summary>
     Private Sub EncoderOutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim WriteBuffer As Byte()
-        Dim asciiEncoding As New System.Text.ASCIIEncoding
+        Dim Ascii As New System.Text.ASCIIEncoding
         If CorrectedOut Then
             Respond.ResponseLabel.Text = "Would You Like To Output Raw Counts?"
             Respond.ShowDialog()
@@ -156,7 +156,7 @@ Public Class EncoderStatusForm
             If TimeDrive = False Then
                 TimeDrive = True
                 oCP.ClearBothBuffers()
-                WriteBuffer = asciiEncoding.GetBytes(WritePort)
+                WriteBuffer = Ascii.GetBytes(WritePort)
                 Try
                     oCP.WriteToPort(WriteBuffer)
                 Catch ex As Exception

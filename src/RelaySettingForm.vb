@@ -43,9 +43,9 @@ Public Class RelaySettingForm
                 TimeDrive = True
                 oCP.ClearBothBuffers()
                 Dim Byt As Byte()
-                Dim asciiEncoding As New System.Text.ASCIIEncoding
+                Dim Ascii As New System.Text.ASCIIEncoding
                 ' One ASCII byte: "i" means all marks, "h" major marks only.
-                Byt = asciiEncoding.GetBytes(WritePort)
+                Byt = Ascii.GetBytes(WritePort)
                 Try
                     oCP.WriteToPort(Byt)
                 Catch ex As Exception

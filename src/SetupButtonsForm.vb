@@ -324,7 +324,7 @@ Public Class SetupButtonsForm
         Else
             CloseRelayWhen = "All Marks"
         End If
-        Dim Marks, Encoder1, EncDir, Depth As String
+        Dim Marks, Encoder1, EncDir, LengthUnit As String
         If (MajorMarkEnable) Then
             Marks = "Enabled"
         Else
@@ -342,15 +342,15 @@ Public Class SetupButtonsForm
             EncDir = "Reversed"
         End If
         If (DepthUnits = "F") Then
-            Depth = "Feet"
+            LengthUnit = "Feet"
         Else
-            Depth = "Meters"
+            LengthUnit = "Meters"
         End If
-        Dim Pounds, ten1, ten2, ten1mode As String
+        Dim WeightUnit, ten1, ten2, ten1mode As String
         If (TensionUnits = "P") Then
-            Pounds = "Pounds"
+            WeightUnit = "Pounds"
         Else
-            Pounds = "Kilograms"
+            WeightUnit = "Kilograms"
         End If
         If (Tension1Enabled) Then
             ten1 = "Enabled"
@@ -376,13 +376,13 @@ Public Class SetupButtonsForm
         ' vbCr & Chr(10) gives the CR LF pair that a multiline TextBox needs for each line break.
         ' Tension 2 Mode is fixed text and does not read any setting.
         Summary.SummaryTextBox.Text = _
-                  "       Depth Units:                                  " & Depth & vbCr & Chr(10) & _
+                  "       Depth Units:                                  " & LengthUnit & vbCr & Chr(10) & _
                   "       Depth Shim:                                   " & Shim & vbCr & Chr(10) & _
                   "       Max Depth Alarm:                      " & MaxDepthAlarm & vbCr & Chr(10) & _
                   "       Surface Alarm:                          " & SurfaceAlarm & vbCr & Chr(10) & _
         "       Mark Distance:                           " & DisableMark & vbCr & Chr(10) & _
                   "       Wheel Size:                               " & WheelSize & vbCr & Chr(10) & _
-                  "       Tension Units:                             " & Pounds & vbCr & Chr(10) & _
+                  "       Tension Units:                             " & WeightUnit & vbCr & Chr(10) & _
                   "       Tension Alarm:                           " & TensionAlarm & vbCr & Chr(10) & _
                   "       Tension 1 Mode:                     " & ten1mode & vbCr & Chr(10) & _
                   "       Tension 1 Status:                      " & ten1 & vbCr & Chr(10) & _

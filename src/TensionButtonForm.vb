@@ -43,47 +43,47 @@ Partial Public Class TensionButtonForm
         If TensionUnits = "P" Then
 
             If SetTensionScale.BarScale0_5000.Checked Then
-                oScope.AxSlider.TicMaxNumber = 5
-                oScope.AxSlider.TicLineNum = 10
-                oScope.AxSlider.Max = 5000
-                oScope.AxSlider.TicEnd = 5000
+                OScope.AxSlider.TicMaxNumber = 5
+                OScope.AxSlider.TicLineNum = 10
+                OScope.AxSlider.Max = 5000
+                OScope.AxSlider.TicEnd = 5000
             ElseIf SetTensionScale.BarScale0_10000.Checked Then
-                oScope.AxSlider.TicMaxNumber = 10
-                oScope.AxSlider.TicLineNum = 20
-                oScope.AxSlider.Max = 10000
-                oScope.AxSlider.TicEnd = 10000
+                OScope.AxSlider.TicMaxNumber = 10
+                OScope.AxSlider.TicLineNum = 20
+                OScope.AxSlider.Max = 10000
+                OScope.AxSlider.TicEnd = 10000
             ElseIf SetTensionScale.BarScale0_2000.Checked Then
-                oScope.AxSlider.TicMaxNumber = 2
-                oScope.AxSlider.TicLineNum = 10
-                oScope.AxSlider.Max = 2000
-                oScope.AxSlider.TicEnd = 2000
+                OScope.AxSlider.TicMaxNumber = 2
+                OScope.AxSlider.TicLineNum = 10
+                OScope.AxSlider.Max = 2000
+                OScope.AxSlider.TicEnd = 2000
             Else
-                oScope.AxSlider.TicMaxNumber = 20
-                oScope.AxSlider.TicLineNum = 20
-                oScope.AxSlider.Max = 20000
-                oScope.AxSlider.TicEnd = 20000
+                OScope.AxSlider.TicMaxNumber = 20
+                OScope.AxSlider.TicLineNum = 20
+                OScope.AxSlider.Max = 20000
+                OScope.AxSlider.TicEnd = 20000
             End If
         Else
             If SetTensionScale.BarScale0_5000.Checked Then
-                oScope.AxSlider.TicMaxNumber = 5
-                oScope.AxSlider.TicLineNum = 20
-                oScope.AxSlider.Max = 2500
-                oScope.AxSlider.TicEnd = 5000
+                OScope.AxSlider.TicMaxNumber = 5
+                OScope.AxSlider.TicLineNum = 20
+                OScope.AxSlider.Max = 2500
+                OScope.AxSlider.TicEnd = 5000
             ElseIf SetTensionScale.BarScale0_10000.Checked Then
-                oScope.AxSlider.TicMaxNumber = 10
-                oScope.AxSlider.TicLineNum = 20
-                oScope.AxSlider.Max = 5000
-                oScope.AxSlider.TicEnd = 10000
+                OScope.AxSlider.TicMaxNumber = 10
+                OScope.AxSlider.TicLineNum = 20
+                OScope.AxSlider.Max = 5000
+                OScope.AxSlider.TicEnd = 10000
             ElseIf SetTensionScale.BarScale0_2000.Checked Then
-                oScope.AxSlider.TicMaxNumber = 1
-                oScope.AxSlider.TicLineNum = 10
-                oScope.AxSlider.Max = 1000
-                oScope.AxSlider.TicEnd = 1000
+                OScope.AxSlider.TicMaxNumber = 1
+                OScope.AxSlider.TicLineNum = 10
+                OScope.AxSlider.Max = 1000
+                OScope.AxSlider.TicEnd = 1000
             Else
-                oScope.AxSlider.TicMaxNumber = 10
-                oScope.AxSlider.TicLineNum = 20
-                oScope.AxSlider.Max = 10000
-                oScope.AxSlider.TicEnd = 10000
+                OScope.AxSlider.TicMaxNumber = 10
+                OScope.AxSlider.TicLineNum = 20
+                OScope.AxSlider.Max = 10000
+                OScope.AxSlider.TicEnd = 10000
             End If
         End If
 
@@ -109,8 +109,8 @@ Partial Public Class TensionButtonForm
                     ' "L1.5" followed by CR.
                     WritePort = "L" & SheaveFactor.Trim
                     Dim TextBytes As Byte()
-                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
-                    TextBytes = asciiEncoding.GetBytes(WritePort & Chr(13))
+                    Dim Ascii As New System.Text.ASCIIEncoding()
+                    TextBytes = Ascii.GetBytes(WritePort & Chr(13))
                     Try
                         oCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -167,47 +167,47 @@ Partial Public Class TensionButtonForm
         If TensionUnits = "P" Then
 
             If SetTensionScale2.BarScale0_5000.Checked Then
-                oScope.AxSlider2.TicMaxNumber = 5
-                oScope.AxSlider2.TicLineNum = 10
-                oScope.AxSlider2.Max = 5000
-                oScope.AxSlider2.TicEnd = 5000
+                OScope.AxSlider2.TicMaxNumber = 5
+                OScope.AxSlider2.TicLineNum = 10
+                OScope.AxSlider2.Max = 5000
+                OScope.AxSlider2.TicEnd = 5000
             ElseIf SetTensionScale2.BarScale0_10000.Checked Then
-                oScope.AxSlider2.TicMaxNumber = 10
-                oScope.AxSlider2.TicLineNum = 20
-                oScope.AxSlider2.Max = 10000
-                oScope.AxSlider2.TicEnd = 10000
+                OScope.AxSlider2.TicMaxNumber = 10
+                OScope.AxSlider2.TicLineNum = 20
+                OScope.AxSlider2.Max = 10000
+                OScope.AxSlider2.TicEnd = 10000
             ElseIf SetTensionScale2.BarScale0_2000.Checked Then
-                oScope.AxSlider2.TicMaxNumber = 2
-                oScope.AxSlider2.TicLineNum = 10
-                oScope.AxSlider2.Max = 2000
-                oScope.AxSlider2.TicEnd = 2000
+                OScope.AxSlider2.TicMaxNumber = 2
+                OScope.AxSlider2.TicLineNum = 10
+                OScope.AxSlider2.Max = 2000
+                OScope.AxSlider2.TicEnd = 2000
             Else
-                oScope.AxSlider2.TicMaxNumber = 20
-                oScope.AxSlider2.TicLineNum = 20
-                oScope.AxSlider2.Max = 20000
-                oScope.AxSlider2.TicEnd = 20000
+                OScope.AxSlider2.TicMaxNumber = 20
+                OScope.AxSlider2.TicLineNum = 20
+                OScope.AxSlider2.Max = 20000
+                OScope.AxSlider2.TicEnd = 20000
             End If
         Else
             If SetTensionScale2.BarScale0_5000.Checked Then
-                oScope.AxSlider2.TicMaxNumber = 5
-                oScope.AxSlider2.TicLineNum = 20
-                oScope.AxSlider2.Max = 2500
-                oScope.AxSlider2.TicEnd = 5000
+                OScope.AxSlider2.TicMaxNumber = 5
+                OScope.AxSlider2.TicLineNum = 20
+                OScope.AxSlider2.Max = 2500
+                OScope.AxSlider2.TicEnd = 5000
             ElseIf SetTensionScale2.BarScale0_10000.Checked Then
-                oScope.AxSlider2.TicMaxNumber = 10
-                oScope.AxSlider2.TicLineNum = 20
-                oScope.AxSlider2.Max = 5000
-                oScope.AxSlider2.TicEnd = 10000
+                OScope.AxSlider2.TicMaxNumber = 10
+                OScope.AxSlider2.TicLineNum = 20
+                OScope.AxSlider2.Max = 5000
+                OScope.AxSlider2.TicEnd = 10000
             ElseIf SetTensionScale2.BarScale0_2000.Checked Then
-                oScope.AxSlider2.TicMaxNumber = 1
-                oScope.AxSlider2.TicLineNum = 10
-                oScope.AxSlider2.Max = 1000
-                oScope.AxSlider2.TicEnd = 1000
+                OScope.AxSlider2.TicMaxNumber = 1
+                OScope.AxSlider2.TicLineNum = 10
+                OScope.AxSlider2.Max = 1000
+                OScope.AxSlider2.TicEnd = 1000
             Else
-                oScope.AxSlider2.TicMaxNumber = 10
-                oScope.AxSlider2.TicLineNum = 20
-                oScope.AxSlider2.Max = 10000
-                oScope.AxSlider2.TicEnd = 10000
+                OScope.AxSlider2.TicMaxNumber = 10
+                OScope.AxSlider2.TicLineNum = 20
+                OScope.AxSlider2.Max = 10000
+                OScope.AxSlider2.TicEnd = 10000
             End If
         End If
 
@@ -251,8 +251,8 @@ Partial Public Class TensionButtonForm
                     ' as "a1200" followed by CR.
                     WritePort = "a" & Fullscale.Trim 'hoistmenu.tensionmenu.tensionfullscale
                     Dim TextBytes As Byte()
-                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
-                    TextBytes = asciiEncoding.GetBytes(WritePort & Chr(13))
+                    Dim Ascii As New System.Text.ASCIIEncoding()
+                    TextBytes = Ascii.GetBytes(WritePort & Chr(13))
                     Try
                         oCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -306,8 +306,8 @@ Partial Public Class TensionButtonForm
                     mCP.ClearBothBuffers()
                     WritePort = StrZeros & "f" 'hoistmenu.tensionmenu.tensionfullscale
                     Dim TextBytes As Byte()
-                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
-                    TextBytes = asciiEncoding.GetBytes(WritePort)
+                    Dim Ascii As New System.Text.ASCIIEncoding()
+                    TextBytes = Ascii.GetBytes(WritePort)
                     Try
                         mCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -341,8 +341,8 @@ Partial Public Class TensionButtonForm
                     mCP.ClearBothBuffers()
                     WritePort = StrSensitivity & "s" 'hoistmenu.tensionmenu.senseticity
                     Dim TextBytes As Byte()
-                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
-                    TextBytes = asciiEncoding.GetBytes(WritePort)
+                    Dim Ascii As New System.Text.ASCIIEncoding()
+                    TextBytes = Ascii.GetBytes(WritePort)
                     Try
                         mCP.WriteToPort(TextBytes)
                     Catch exp As Exception
@@ -372,8 +372,8 @@ Partial Public Class TensionButtonForm
                     ' followed by CR.
                     WritePort = "=" & VoltsFullscale.Trim 'hoistmenu.tensionmenu.tensionfullscale
                     Dim TextBytes As Byte()
-                    Dim asciiEncoding As New System.Text.ASCIIEncoding()
-                    TextBytes = asciiEncoding.GetBytes(WritePort & Chr(13))
+                    Dim Ascii As New System.Text.ASCIIEncoding()
+                    TextBytes = Ascii.GetBytes(WritePort & Chr(13))
                     Try
                         oCP.WriteToPort(TextBytes)
                     Catch exp As Exception
