@@ -373,32 +373,32 @@ Public Class SetupButtonsForm
                 ten1mode = "4-20 MilliAmp"
             End If
         End If
-        ' vbCr & Chr(10) gives the CR LF pair that a multiline TextBox needs for each line break.
+        ' Each line ends with vbCrLf, the CR LF pair that a multiline TextBox needs for a break.
         ' Tension 2 Mode is fixed text and does not read any setting.
         Summary.SummaryTextBox.Text = _
-                  "       Depth Units:                                  " & LengthUnit & vbCr & Chr(10) & _
-                  "       Depth Shim:                                   " & Shim & vbCr & Chr(10) & _
-                  "       Max Depth Alarm:                      " & MaxDepthAlarm & vbCr & Chr(10) & _
-                  "       Surface Alarm:                          " & SurfaceAlarm & vbCr & Chr(10) & _
-        "       Mark Distance:                           " & DisableMark & vbCr & Chr(10) & _
-                  "       Wheel Size:                               " & WheelSize & vbCr & Chr(10) & _
-                  "       Tension Units:                             " & WeightUnit & vbCr & Chr(10) & _
-                  "       Tension Alarm:                           " & TensionAlarm & vbCr & Chr(10) & _
-                  "       Tension 1 Mode:                     " & ten1mode & vbCr & Chr(10) & _
-                  "       Tension 1 Status:                      " & ten1 & vbCr & Chr(10) & _
-                  "       Ten1 Weight Fullscale(Lbs):      " & Fullscale & vbCr & Chr(10) & _
-                  "       Ten1 Volts Fullscale:              " & VoltsFullscale & vbCr & Chr(10) & _
-                  "       Tension 2 Mode:                      Low Voltage" & vbCr & Chr(10) & _
-                  "       Tension 2 Status:                       " & ten2 & vbCr & Chr(10) & _
-                  "       Ten2 Weight Fullscale(Lbs):      " & Fullscale2 & vbCr & Chr(10) & _
-                  "       Ten2 Sensitivity(mv/v):             " & Sensitivity2 & vbCr & Chr(10) & _
-                  "       Sheave Whl Factor:                   " & SheaveFactor & vbCr & Chr(10) & _
-                  "       Encoder PPR:                              " & EncoderPPR & vbCr & Chr(10) & _
-                  "       Encoder 1:                                    " & Encoder1 & vbCr & Chr(10) & _
-                  "       Encoder Direction:                        " & EncDir & vbCr & Chr(10) & _
-                  "       Major Mark Dis/Enable:                       " & Marks & vbCr & Chr(10) & _
-                  "       Close Relay On:                           " & CloseRelayWhen & vbCr & Chr(10) & _
-                  "                                                     " & vbCr & Chr(10)
+                  "       Depth Units:                                  " & LengthUnit & vbCrLf & _
+                  "       Depth Shim:                                   " & Shim & vbCrLf & _
+                  "       Max Depth Alarm:                      " & MaxDepthAlarm & vbCrLf & _
+                  "       Surface Alarm:                          " & SurfaceAlarm & vbCrLf & _
+        "       Mark Distance:                           " & DisableMark & vbCrLf & _
+                  "       Wheel Size:                               " & WheelSize & vbCrLf & _
+                  "       Tension Units:                             " & WeightUnit & vbCrLf & _
+                  "       Tension Alarm:                           " & TensionAlarm & vbCrLf & _
+                  "       Tension 1 Mode:                     " & ten1mode & vbCrLf & _
+                  "       Tension 1 Status:                      " & ten1 & vbCrLf & _
+                  "       Ten1 Weight Fullscale(Lbs):      " & Fullscale & vbCrLf & _
+                  "       Ten1 Volts Fullscale:              " & VoltsFullscale & vbCrLf & _
+                  "       Tension 2 Mode:                      Low Voltage" & vbCrLf & _
+                  "       Tension 2 Status:                       " & ten2 & vbCrLf & _
+                  "       Ten2 Weight Fullscale(Lbs):      " & Fullscale2 & vbCrLf & _
+                  "       Ten2 Sensitivity(mv/v):             " & Sensitivity2 & vbCrLf & _
+                  "       Sheave Whl Factor:                   " & SheaveFactor & vbCrLf & _
+                  "       Encoder PPR:                              " & EncoderPPR & vbCrLf & _
+                  "       Encoder 1:                                    " & Encoder1 & vbCrLf & _
+                  "       Encoder Direction:                        " & EncDir & vbCrLf & _
+                  "       Major Mark Dis/Enable:                       " & Marks & vbCrLf & _
+                  "       Close Relay On:                           " & CloseRelayWhen & vbCrLf & _
+                  "                                                     " & vbCrLf
         ' Selecting ExitButton before ShowDialog makes it the focused control when the summary
         ' opens.
         Summary.ExitButton.Select()
