@@ -241,7 +241,7 @@ Partial Public Class TensionButtonForm
                 ' The new value is stored before the port is checked. When the port is closed, the
                 ' setting still changes and only the send is skipped.
                 Fullscale = GetInput.NewValue.Text
-                If CommMenu.CommPortOpen Then 'hoistmenu.tensionmenu.tensionfullscale
+                If CommMenu.CommPortOpen Then
                     ' TimeDrive stays True only around the write. It is reset after the Try, so it
                     ' is cleared even when the write throws and the error is only shown in a
                     ' message box.
@@ -249,7 +249,7 @@ Partial Public Class TensionButtonForm
                     oCP.ClearBothBuffers()
                     ' The fullscale is sent as typed, with no padding. For example, 1200 goes out
                     ' as "a1200" followed by CR.
-                    WritePort = "a" & Fullscale.Trim 'hoistmenu.tensionmenu.tensionfullscale
+                    WritePort = "a" & Fullscale.Trim
                     Dim TextBytes As Byte()
                     Dim Ascii As New System.Text.ASCIIEncoding()
                     TextBytes = Ascii.GetBytes(WritePort & Chr(13))
@@ -288,23 +288,23 @@ Partial Public Class TensionButtonForm
                 ' letter and no carriage return. For example, 42 is sent as "00042f". The 1-50000
                 ' range check keeps every accepted value at five digits or fewer.
                 If FSNum < 10 Then
-                    StrZeros = "0000" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                    StrZeros = "0000" & Fullscale2
                 ElseIf FSNum < 100 Then
-                    StrZeros = "000" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                    StrZeros = "000" & Fullscale2
                 ElseIf FSNum < 1000 Then
-                    StrZeros = "00" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                    StrZeros = "00" & Fullscale2
                 ElseIf FSNum < 10000 Then
-                    StrZeros = "0" & Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                    StrZeros = "0" & Fullscale2
                 Else
-                    StrZeros = Fullscale2 'hoistmenu.tensionmenu.tensionfullscale
+                    StrZeros = Fullscale2
                 End If
 
                 ' Channel 2 settings go through mCP and depend on Com2PortOpen. Channel 1 settings
                 ' go through oCP and depend on CommMenu.CommPortOpen.
-                If Com2PortOpen Then 'hoistmenu.tensionmenu.tensionfullscale
+                If Com2PortOpen Then
                     TimeDrive = True
                     mCP.ClearBothBuffers()
-                    WritePort = StrZeros & "f" 'hoistmenu.tensionmenu.tensionfullscale
+                    WritePort = StrZeros & "f"
                     Dim TextBytes As Byte()
                     Dim Ascii As New System.Text.ASCIIEncoding()
                     TextBytes = Ascii.GetBytes(WritePort)
@@ -336,10 +336,10 @@ Partial Public Class TensionButtonForm
                 DecAdjustment = CInt(Val(Sensitivity2) * 1000)
                 StrSensitivity = Str(DecAdjustment)
                 StrSensitivity = StrSensitivity.Trim
-                If Com2PortOpen Then 'hoistmenu.tensionmenu.senseticity
+                If Com2PortOpen Then
                     TimeDrive = True
                     mCP.ClearBothBuffers()
-                    WritePort = StrSensitivity & "s" 'hoistmenu.tensionmenu.senseticity
+                    WritePort = StrSensitivity & "s"
                     Dim TextBytes As Byte()
                     Dim Ascii As New System.Text.ASCIIEncoding()
                     TextBytes = Ascii.GetBytes(WritePort)
@@ -365,12 +365,12 @@ Partial Public Class TensionButtonForm
             If Val(GetInput.NewValue.Text) >= 0.1 And
               Val(GetInput.NewValue.Text) <= 10 Then
                 VoltsFullscale = GetInput.NewValue.Text
-                If CommMenu.CommPortOpen Then 'hoistmenu.tensionmenu.tensionfullscale
+                If CommMenu.CommPortOpen Then
                     TimeDrive = True
                     oCP.ClearBothBuffers()
                     ' The volts value is sent as typed. For example, 2.5 goes out as "=2.5"
                     ' followed by CR.
-                    WritePort = "=" & VoltsFullscale.Trim 'hoistmenu.tensionmenu.tensionfullscale
+                    WritePort = "=" & VoltsFullscale.Trim
                     Dim TextBytes As Byte()
                     Dim Ascii As New System.Text.ASCIIEncoding()
                     TextBytes = Ascii.GetBytes(WritePort & Chr(13))
