@@ -614,12 +614,7 @@ Module MainModule
                     OScope.AxSlider2.Visible = True
                     OScope.TensionBox2.Visible = True
                 Else
-                    Tension2Enabled = False
-                    Tension2Status.Tension2TextBox.Text = "Disabled"
-                    OScope.TensionLabel2.Text = "Tension 2 Disabled"
-                    OScope.TensionLabel2.ForeColor = System.Drawing.Color.Red
-                    OScope.AxSlider2.Visible = False
-                    OScope.TensionBox2.Visible = False
+                    Tension2Status.DisableTension2()
                 End If
                 Input(DATFileHandle, Result)                                            'Tension 2 Fullscale
                 Fullscale2 = Result
@@ -645,21 +640,11 @@ Module MainModule
                     Com2PortOpen = True
                 Catch
                     MessageBox.Show("Error Opening Comm Port 2")
-                    Tension2Enabled = False
-                    Tension2Status.Tension2TextBox.Text = "Disabled"
-                    OScope.TensionLabel2.Text = "Tension 2 Disabled"
-                    OScope.TensionLabel2.ForeColor = System.Drawing.Color.Red
-                    OScope.AxSlider2.Visible = False
-                    OScope.TensionBox2.Visible = False
+                    Tension2Status.DisableTension2()
                 End Try
             Else
                 MessageBox.Show("COM2 Port NON-EXISTENT - NO Tension 2 Information!")
-                Tension2Enabled = False
-                Tension2Status.Tension2TextBox.Text = "Disabled"
-                OScope.TensionLabel2.Text = "Tension 2 Disabled"
-                OScope.TensionLabel2.ForeColor = System.Drawing.Color.Red
-                OScope.AxSlider2.Visible = False
-                OScope.TensionBox2.Visible = False
+                Tension2Status.DisableTension2()
             End If
         End If
 
@@ -1226,12 +1211,7 @@ Module MainModule
         GroovedWheel = False                  'Wheel is NOT grooved
         SetLineSize.GroovedWheelTextBox.Text = "NO"
         Com2PortOpen = False                 ' The second serial port is not open or not present
-        Tension2Enabled = False               'Initialize Tension2Enabled to No
-        Tension2Status.Tension2TextBox.Text = "Disabled"
-        OScope.TensionLabel2.Text = "Tension 2 Disabled"
-        OScope.TensionLabel2.ForeColor = System.Drawing.Color.Red
-        OScope.AxSlider2.Visible = False
-        OScope.TensionBox2.Visible = False
+        Tension2Status.DisableTension2()        'Initialize Tension2Enabled to No
         Tension1Enabled = False               'Initialize Tension1Enabled to No
         Tension1Status.Tension1TextBox.Text = "Disabled"
         OScope.TensionLabel.Text = "Tension 1 Disabled"

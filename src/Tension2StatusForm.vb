@@ -12,12 +12,7 @@ Public Class Tension2StatusForm
             Respond.ResponseLabel.Text = "Would You Like To Disable Tension 2?"
             Respond.ShowDialog()
             If Response Then
-                Tension2Enabled = False
-                Tension2TextBox.Text = "Disabled"
-                OScope.TensionLabel2.Text = "Tension 2 Disabled"
-                OScope.TensionLabel2.ForeColor = Color.Red
-                OScope.AxSlider2.Visible = False
-                OScope.TensionBox2.Visible = False
+                DisableTension2()
 
                 Try
                     mCP.Close()
@@ -49,22 +44,12 @@ Public Class Tension2StatusForm
                     Catch
                         ' Without the port no tension 2 data can come, so the enable is undone.
                         MessageBox.Show("Error Opening Comm Port 2")
-                        Tension2Enabled = False
-                        Tension2TextBox.Text = "Disabled"
-                        OScope.TensionLabel2.Text = "Tension 2 Disabled"
-                        OScope.TensionLabel2.ForeColor = Color.Red
-                        OScope.AxSlider2.Visible = False
-                        OScope.TensionBox2.Visible = False
+                        DisableTension2()
                     End Try
                 Else
                     ' Without the port, undo the enable. Clearing Com2PortOpen also skips the
                     ' full-scale exchange below.
-                    Tension2Enabled = False
-                    Tension2TextBox.Text = "Disabled"
-                    OScope.TensionLabel2.Text = "Tension 2 Disabled"
-                    OScope.TensionLabel2.ForeColor = Color.Red
-                    OScope.AxSlider2.Visible = False
-                    OScope.TensionBox2.Visible = False
+                    DisableTension2()
                     Com2PortOpen = False
                     MessageBox.Show("COM2 Port NON-EXISTENT - NO Tension 2 Information!")
                 End If
@@ -129,6 +114,19 @@ Public Class Tension2StatusForm
             End If
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Turns tension 2 off: clears Tension2Enabled, then shows it disabled here and on the main
+    ''' window, whose tension 2 bar is hidden.
+    ''' </summary>
+    Public Sub DisableTension2()
+        Tension2Enabled = False
+        Tension2TextBox.Text = "Disabled"
+        OScope.TensionLabel2.Text = "Tension 2 Disabled"
+        OScope.TensionLabel2.ForeColor = Color.Red
+        OScope.AxSlider2.Visible = False
+        OScope.TensionBox2.Visible = False
     End Sub
 
     Private Sub Tension2TextBox_TextChanged(ByVal sender As Object, _
